@@ -1,26 +1,26 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim cProject As New ProjectClass
-    Dim cTempProject As New ProjectClass
-    Dim cAOC As New AOCClass
-    Dim cTempAOC As New AOCClass
-    Dim cCLO As New CLOClass
-    Dim cTempCLO As New CLOClass
-    Dim cDimming As New DimmingClass
-    Dim cTempDimming As New DimmingClass
-    Dim cMidpointData As New MidpointDataClass
-    Dim cTempMidpointData As New MidpointDataClass
-    Dim cOverride As New OverrideClass
-    Dim cTempOverride As New OverrideClass
-    Dim cFadeTime As New FadeTimeClass
-    Dim cTempFadeTime As New FadeTimeClass
-    Dim cLifeTime As New LifeTimeClass
-    Dim cTempLifeTime As New LifeTimeClass
-    Dim cOperatingTime As New OperatingTimeClass
-    Dim cTempOperatingTime As New OperatingTimeClass
-    Dim cDayLog As New DayLogClass
-    Dim cTempDayLog As New DayLogClass
+    Friend cProject As New ProjectClass
+    Friend cTempProject As New ProjectClass
+    Friend cAOC As New AOCClass
+    Friend cTempAOC As New AOCClass
+    Friend cCLO As New CLOClass
+    Friend cTempCLO As New CLOClass
+    Friend cDimming As New DimmingClass
+    Friend cTempDimming As New DimmingClass
+    Friend cMidpointData As New MidpointDataClass
+    Friend cTempMidpointData As New MidpointDataClass
+    Friend cOverride As New OverrideClass
+    Friend cTempOverride As New OverrideClass
+    Friend cFadeTime As New FadeTimeClass
+    Friend cTempFadeTime As New FadeTimeClass
+    Friend cLifeTime As New LifeTimeClass
+    Friend cTempLifeTime As New LifeTimeClass
+    Friend cOperatingTime As New OperatingTimeClass
+    Friend cTempOperatingTime As New OperatingTimeClass
+    Friend cDayLog As New DayLogClass
+    Friend cTempDayLog As New DayLogClass
     Dim cFileHandle As New FileHandleClass
     Dim cCommand As New CommandClass
 
@@ -48,11 +48,11 @@ Partial Public Class MainForm
     ''' </summary>
     Dim readingFile As Boolean = False
 
-    Dim keyin As Boolean = True
+    Friend keyin As Boolean = True
     ' [Add]20150818 edit start
-    Dim tempTimeZone As Double = 0
-    Dim tempLongitde As Double = 0
-    Dim tempLatitude As Double = 0
+    Friend tempTimeZone As Double = 0
+    Friend tempLongitde As Double = 0
+    Friend tempLatitude As Double = 0
 
     Public Sub New()
 

@@ -619,6 +619,29 @@ Partial Public Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' Shows the level count of cTempDimming.LevelSatge in ComboBox1 and enables only the bars and
+    ''' boxes that the stage uses: level n, and the time that starts it, from a stage of n on.
+    ''' </summary>
+    Private Sub InitialLevelAndTimeBars()
+        ComboBox1.SelectedIndex = cTempDimming.LevelSatge - 2
+
+        Level3_Bar.Enabled = cTempDimming.LevelSatge >= 3
+        Level3_TextBox.Enabled = Level3_Bar.Enabled
+        Time2_Bar.Enabled = Level3_Bar.Enabled
+        Time2_TextBox.Enabled = Level3_Bar.Enabled
+
+        Level4_Bar.Enabled = cTempDimming.LevelSatge >= 4
+        Level4_TextBox.Enabled = Level4_Bar.Enabled
+        Time3_Bar.Enabled = Level4_Bar.Enabled
+        Time3_TextBox.Enabled = Level4_Bar.Enabled
+
+        Level5_Bar.Enabled = cTempDimming.LevelSatge >= 5
+        Level5_TextBox.Enabled = Level5_Bar.Enabled
+        Time4_Bar.Enabled = Level5_Bar.Enabled
+        Time4_TextBox.Enabled = Level5_Bar.Enabled
+    End Sub
+
     Private Sub LoadProfileParameters(index As Integer)
         Try
             ' Limits are set before values so each value lands within the new profile's range. An

@@ -7,6 +7,54 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Puts every cTemp object into the controls, after an upload from the device or after a file
+    ''' is opened. A file's values also become the saved state, so closing asks only about later
+    ''' changes; values from the device stay unsaved until Save.
+    ''' </summary>
+    Private Sub LoadDataToObjects(ByVal fromDevice As Boolean)
+        ' The AOC handlers rewrite cTempAOC as each box changes, so its values are taken first.
+        Dim currentPercent As Integer = cTempAOC.CurrentPercent
+        Dim currentmA As Integer = cTempAOC.CurrentmA
+
+        TextBox1.Text = cTempProject.ClientName
+        TextBox2.Text = cTempProject.ProjectName
+
+        CheckBox5.Checked = cTempAOC.Enabled
+        TextBox3.Text = IIf(currentmA = 0, "N/A", currentmA)
+        TextBox4.Text = currentPercent
+        Send_Checkbox1.Checked = cTempAOC.SendCommand
+
+        ' The CLO handlers stand still while readingFile is set, so the stored table is shown as
+        ' it is instead of the default ramp.
+        readingFile = True
+        CheckBox14.Checked = cTempCLO.Enabled
+        CheckBox3.Checked = cTempCLO.Enabled
+        ComboBox2.Enabled = cTempCLO.Enabled
+        DataGridView1.Enabled = cTempCLO.Enabled
+        ComboBox2.SelectedIndex = cTempCLO.Division - 2
+        DataGridView1.Rows.Clear()
+        For i As Integer = 0 To cTempCLO.Division - 1
+            DataGridView1.Rows.Add(cTempCLO.WorkTime(i), cTempCLO.CLOFactor(i))
+        Next i
+        DataGridView1.ClearSelection()
+        readingFile = False
+        Send_Checkbox2.Checked = cTempCLO.SendCommand
+        Call DrawCLOCurve()
+
+        Call LoadDimmingDataToObjects(cTempDimming)
+        Call LoadOverrideDataToObjects(cTempOverride)
+        Call LoadFadeTimeDataToObjects(cTempFadeTime)
+        Call LoadLifeTimeDataToObjects(cTempLifeTime)
+        Call LoadDriverOperatingTimeDataToObjects(cTempOperatingTime)
+        Call LoadDayLogDataToObjects(cTempDayLog)
+        Call LoadMidpointDatatoObjects(cTempMidpointData)
+
+        If Not fromDevice Then
+            Call OverrideData()
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Fills the dimming controls. ComboBox1 index = LevelSatge - 2, so a stage of 2 selects index
     ''' 0. LearningOnTime is 1-based against a 0-based index.
     ''' </summary>

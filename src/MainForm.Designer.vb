@@ -378,7 +378,6 @@ Partial Class MainForm
         '
         Me.SerialPort1.BaudRate = 2400
         Me.SerialPort1.ReadTimeout = 100
-        Me.SerialPort1.ReceivedBytesThreshold = 12
         Me.SerialPort1.WriteTimeout = 50
         '
         'WriteTimer
