@@ -482,7 +482,12 @@ J1:     ComPortItem(0) = ""
 
     Private Sub DataGridView1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValueChanged
         Dim i As Integer
-        If e.RowIndex >= 0 Then
+        Static checking As Boolean
+        ' Mono raises this event for the grid's own writes as well, each added row included: only
+        ' a whole table is checked, not while values are being loaded, and the check's own writes
+        ' do not start it again.
+        If e.RowIndex >= 0 And DataGridView1.RowCount >= Val(ComboBox2.Text) And Not readingFile And Not checking Then
+            checking = True
             ' Each row is clamped and kept no lower than the row above, so times and factors never
             ' decrease down the table.
             For i = 0 To Val(ComboBox2.Text) - 1 Step 1
@@ -512,6 +517,7 @@ J1:     ComPortItem(0) = ""
                     cTempCLO.CLOFactor(i) = cTempCLO.CLOFactor(i - 1)
                 Next i
             End If
+            checking = False
         End If
 
         Try

@@ -346,14 +346,14 @@ Partial Public Class MainForm
 
         ' Text is read as HHMM digits: "1830" gives 18*60 + 30 = 1110 minutes. Minutes over 59 are
         ' cut to 59, so "1875" gives 1139. Val stops at the first non-numeric character, and empty
-        ' text gives 0.
-        If Val(Time1_TextBox.Text) Mod 100 > 59 Then
+        ' text gives 0. The colon is dropped: while the text is being set, Mono shows it here.
+        If Val(Replace(Time1_TextBox.Text, ":", "")) Mod 100 > 59 Then
             check_min = 59
         Else
-            check_min = Val(Time1_TextBox.Text) Mod 100
+            check_min = Val(Replace(Time1_TextBox.Text, ":", "")) Mod 100
         End If
 
-        total_min = Fix(Val(Time1_TextBox.Text) / 100) * 60 + check_min
+        total_min = Fix(Val(Replace(Time1_TextBox.Text, ":", "")) / 100) * 60 + check_min
 
         ' Profile 2 runs across midnight, so times from 00:00 to 10:00 move to the next day by
         ' adding 1440 minutes: "0130" becomes 1530.
@@ -406,13 +406,13 @@ Partial Public Class MainForm
         Dim check_min As Integer
         Dim total_min As Integer
 
-        If Val(Time2_TextBox.Text) Mod 100 > 59 Then
+        If Val(Replace(Time2_TextBox.Text, ":", "")) Mod 100 > 59 Then
             check_min = 59
         Else
-            check_min = Val(Time2_TextBox.Text) Mod 100
+            check_min = Val(Replace(Time2_TextBox.Text, ":", "")) Mod 100
         End If
 
-        total_min = Fix(Val(Time2_TextBox.Text) / 100) * 60 + check_min
+        total_min = Fix(Val(Replace(Time2_TextBox.Text, ":", "")) / 100) * 60 + check_min
 
         If (cTempDimming.CurrentProfile = 2 And total_min >= 0 And total_min <= 600) Then
             total_min = total_min + 1440
@@ -456,13 +456,13 @@ Partial Public Class MainForm
         Dim check_min As Integer
         Dim total_min As Integer
 
-        If Val(Time3_TextBox.Text) Mod 100 > 59 Then
+        If Val(Replace(Time3_TextBox.Text, ":", "")) Mod 100 > 59 Then
             check_min = 59
         Else
-            check_min = Val(Time3_TextBox.Text) Mod 100
+            check_min = Val(Replace(Time3_TextBox.Text, ":", "")) Mod 100
         End If
 
-        total_min = Fix(Val(Time3_TextBox.Text) / 100) * 60 + check_min
+        total_min = Fix(Val(Replace(Time3_TextBox.Text, ":", "")) / 100) * 60 + check_min
 
 
         If (cTempDimming.CurrentProfile = 2 And total_min >= 0 And total_min <= 600) Then
@@ -507,14 +507,14 @@ Partial Public Class MainForm
         Dim check_min As Integer
         Dim total_min As Integer
 
-        If Val(Time4_TextBox.Text) Mod 100 > 59 Then
+        If Val(Replace(Time4_TextBox.Text, ":", "")) Mod 100 > 59 Then
             check_min = 59
         Else
-            check_min = Val(Time4_TextBox.Text) Mod 100
+            check_min = Val(Replace(Time4_TextBox.Text, ":", "")) Mod 100
         End If
 
 
-        total_min = Fix(Val(Time4_TextBox.Text) / 100) * 60 + check_min
+        total_min = Fix(Val(Replace(Time4_TextBox.Text, ":", "")) / 100) * 60 + check_min
 
         If (cTempDimming.CurrentProfile = 2 And total_min >= 0 And total_min <= 600) Then
             total_min = total_min + 1440
