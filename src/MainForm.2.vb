@@ -224,7 +224,7 @@ J1:     ComPortItem(0) = ""
         End If
     End Sub
 
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress, TextBox16.KeyPress, TextBox15.KeyPress, TextBox9.KeyPress, TextBox6.KeyPress, TextBox4.KeyPress, TextBox3.KeyPress, EditingControl.KeyPress
+    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox13.KeyPress, TextBox16.KeyPress, TextBox15.KeyPress, TextBox9.KeyPress, TextBox6.KeyPress, TextBox4.KeyPress, TextBox3.KeyPress, EditingControl.KeyPress, Level1_TextBox.KeyPress, Level2_TextBox.KeyPress, Level3_TextBox.KeyPress, Level4_TextBox.KeyPress, Level5_TextBox.KeyPress
 
         ' Only digits and control keys such as Backspace pass; the grid editing control shares
         ' this filter, so CLO and fade cells accept digits only.
@@ -626,6 +626,36 @@ J1:     ComPortItem(0) = ""
                     Call SwitchFadeTime(True, 150)
                 End If
             End If
+        End If
+
+    End Sub
+
+    Private Sub DataGridView2_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
+
+        ' An interval typed into the grid goes to its row's bar, within the bar's range, and to
+        ' cTempFadeTime. The first step stays 1, as SwitchFadeTime keeps it.
+        If e.RowIndex >= 0 And e.ColumnIndex = 1 Then
+            Dim bar As TrackBar = CType(GroupBox6.Controls("TrackBar" & (e.RowIndex + 2)), TrackBar)
+            Dim interval As Integer = Val(DataGridView2.Rows(e.RowIndex).Cells(1).Value)
+            bar.Value = IIf(e.RowIndex = 0, 1, IIf(interval > bar.Maximum, bar.Maximum, IIf(interval < bar.Minimum, bar.Minimum, interval)))
+            cTempFadeTime.Interval(e.RowIndex) = bar.Value
+            ' The cell is rewritten only when the bar changed the value, since Mono raises this
+            ' event again for every write.
+            If interval <> bar.Value Then
+                DataGridView2.Rows(e.RowIndex).Cells(1).Value = bar.Value.ToString
+            End If
+        End If
+
+    End Sub
+
+    Private Sub TrackBar2_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll, TrackBar3.Scroll, TrackBar4.Scroll, TrackBar5.Scroll, TrackBar6.Scroll
+
+        ' TrackBar2 to TrackBar6 belong to fade steps 1 to 5, the grid's rows 0 to 4.
+        Dim bar As TrackBar = CType(sender, TrackBar)
+        Dim row As Integer = Val(bar.Name.Substring(8)) - 2
+        cTempFadeTime.Interval(row) = bar.Value
+        If row < DataGridView2.RowCount Then
+            DataGridView2.Rows(row).Cells(1).Value = bar.Value.ToString
         End If
 
     End Sub

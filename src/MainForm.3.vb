@@ -642,6 +642,70 @@ Partial Public Class MainForm
         Time4_TextBox.Enabled = Level5_Bar.Enabled
     End Sub
 
+    Private Sub Level1_TextBox_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Level1_TextBox.Leave, Level2_TextBox.Leave, Level3_TextBox.Leave, Level4_TextBox.Leave, Level5_TextBox.Leave
+        ' The typed level goes to its bar within the bar's 10 to 100, then the bar's own Scroll
+        ' work follows: unused levels folded, cTempDimming stored, curve redrawn.
+        Dim box As MaskedTextBox = CType(sender, MaskedTextBox)
+        Dim bar As TrackBar = CType(GroupBox10.Controls(box.Name.Replace("_TextBox", "_Bar")), TrackBar)
+        bar.Value = IIf(Val(box.Text) > bar.Maximum, bar.Maximum, IIf(Val(box.Text) < bar.Minimum, bar.Minimum, Val(box.Text)))
+        Call Level1_Bar_Scroll(bar, e)
+    End Sub
+
+    Private Sub ComboBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.TextChanged
+        Try
+            ' Items are level counts 2 to 5 in order, so index is value minus 2; out-of-range
+            ' entries go to 2 or 5.
+            ComboBox1.SelectedIndex = IIf(Val(ComboBox1.Text) > 5, 3, IIf(Val(ComboBox1.Text) < 2, 0, Val(ComboBox1.Text) - 2))
+        Catch
+        End Try
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' The level count: levels past it fold onto the last used one, the bars show the folded
+        ' values with only the used ones enabled, and the fade steps follow the count.
+        cTempDimming.LevelSatge = ComboBox1.SelectedIndex + 2
+        Call cTempDimming.SetLevelStage(cTempDimming.LevelSatge)
+        Call InitialLevelAndTimeBars()
+        Call LoadProfileParameters(cTempDimming.CurrentProfile)
+        TextBox7.Text = cTempDimming.LevelSatge.ToString
+        Call draw_curve()
+    End Sub
+
+    Private Sub BT_Midpoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Midpoint.Click
+        ' The dialog's Cancel puts the location back from these.
+        tempTimeZone = cTempDimming.TimeZone
+        tempLongitde = cTempDimming.Longitude
+        tempLatitude = cTempDimming.Latitude
+        Call LoadMidpointDatatoObjects(cTempMidpointData)
+        MidpointShiftDialog.ShowDialog()
+    End Sub
+
+    Private Sub CheckBox11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
+        CheckBox4.Checked = CheckBox11.Checked
+        cTempOperatingTime.EOLAlertEnabled = CheckBox11.Checked
+    End Sub
+
+    Private Sub TextBox15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox15.TextChanged
+        ' An emptied box keeps the last value until Leave puts it back.
+        If TextBox15.Text <> "" Then
+            cTempOperatingTime.DriverWarranty = Val(TextBox15.Text)
+        End If
+    End Sub
+
+    Private Sub TextBox15_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox15.Leave
+        If TextBox15.Text = "" Then
+            TextBox15.Text = cTempOperatingTime.DriverWarranty.ToString
+        End If
+    End Sub
+
+    Private Sub DayLogInitialEnabled_CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayLogInitialEnabled_CheckBox.CheckedChanged
+        cTempDayLog.Enabled = DayLogInitialEnabled_CheckBox.Checked
+    End Sub
+
+    Private Sub DayLogInitialTime_NumericUpDown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayLogInitialTime_NumericUpDown.ValueChanged
+        cTempDayLog.InitialTime = DayLogInitialTime_NumericUpDown.Value
+    End Sub
+
     Private Sub LoadProfileParameters(index As Integer)
         Try
             ' Limits are set before values so each value lands within the new profile's range. An

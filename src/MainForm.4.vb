@@ -212,6 +212,28 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
+    ''' Reads a saved file into the temp settings and shows them on every tab. Timer1 is paused for
+    ''' the read as Save pauses it.
+    ''' </summary>
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, ToolOpen.Click
+
+        OpenFileDialog1.Filter = "Smart Timer Dimming file(*.csv)|*.csv"
+        OpenFileDialog1.Title = "Open File"
+        OpenFileDialog1.DefaultExt = ".csv"
+        Timer1.Enabled = False
+
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            cFileHandle.FilePath = OpenFileDialog1.FileName
+            cFileHandle.ReadFromFile()
+            Call LoadDataToObjects(False)
+
+        End If
+        Timer1.Enabled = True
+
+    End Sub
+
+    ''' <summary>
     ''' Always asks for a file name. The chosen name is then reused by later plain saves.
     ''' </summary>
     Private Sub AsSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsSave.Click
@@ -315,6 +337,18 @@ Partial Public Class MainForm
 
     End Sub
 
+
+    Private Sub OperatingDownload_Checkbox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OperatingDownload_Checkbox.CheckedChanged
+
+        cTempOperatingTime.SendCommand = OperatingDownload_Checkbox.Checked  'change the data into the temp class
+
+    End Sub
+
+    Private Sub DayLogDownload_CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DayLogDownload_CheckBox.CheckedChanged
+
+        cTempDayLog.SendCommand = DayLogDownload_CheckBox.Checked  'change the data into the temp class
+
+    End Sub
 
     Private Sub LearningOnTime_ComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LearningOnTime_ComboBox.SelectedIndexChanged
 

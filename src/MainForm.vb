@@ -132,4 +132,48 @@ Partial Public Class MainForm
     Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Long, ByVal hWndInsertAfter As Long, _
     ByVal x As Long, ByVal y As Long, ByVal cx As Long, ByVal cy As Long, ByVal wFlags As Long) As Long
 
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        CheckBox8.Checked = CheckBox2.Checked
+        cTempLifeTime.Enabled = CheckBox2.Checked
+    End Sub
+
+    Private Sub Lifetime_LEDWorkTime_CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Lifetime_LEDWorkTime_CheckBox.CheckedChanged
+        ' The LED work time can be typed only while it is to be sent.
+        TextBox9.ReadOnly = Not Lifetime_LEDWorkTime_CheckBox.Checked
+        cTempLifeTime.WorkTimeEnabled = Lifetime_LEDWorkTime_CheckBox.Checked
+    End Sub
+
+    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
+        cTempLifeTime.ResetEnabled = CheckBox9.Checked
+    End Sub
+
+    Private Sub TextBox9_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox9.TextChanged
+        ' An emptied box keeps the last value until Leave puts it back.
+        If TextBox9.Text <> "" Then
+            cTempLifeTime.WorkTime = Val(TextBox9.Text)
+        End If
+    End Sub
+
+    Private Sub TextBox9_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox9.Leave
+        If TextBox9.Text = "" Then
+            TextBox9.Text = cTempLifeTime.WorkTime.ToString
+        End If
+    End Sub
+
+    Private Sub TextBox13_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox13.TextChanged
+        If TextBox13.Text <> "" Then
+            cTempLifeTime.Warranty = Val(TextBox13.Text)
+        End If
+    End Sub
+
+    Private Sub TextBox13_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox13.Leave
+        If TextBox13.Text = "" Then
+            TextBox13.Text = cTempLifeTime.Warranty.ToString
+        End If
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        MsgBox(My.Application.Info.Title & vbNewLine & "Version " & My.Application.Info.Version.ToString, MsgBoxStyle.Information, "About")
+    End Sub
+
 End Class
