@@ -14,6 +14,7 @@ Module Runner
         StartTests.Register()
         SettingsTests.Register()
         FileTests.Register()
+        DeviceTests.Register()
         Dim passed As Integer = 0, failed As Integer = 0
         For Each t In Tests
             If args.Length > 0 AndAlso Not t.Key.Contains(args(0)) Then Continue For
