@@ -42,7 +42,6 @@ Module DeviceTests
     End Sub
 
     Sub StopDevice()
-        If Environment.GetEnvironmentVariable("DEVICE_LOG") <> "" Then Console.WriteLine(String.Join(vbNewLine, DeviceSaid))
         For Each p In {device, socat}
             If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill() : p.WaitForExit()
         Next
