@@ -411,6 +411,9 @@ J1:     ComPortItem(0) = ""
 
         Dim clofactor As Integer = 0
         Dim workTime As Integer = 0
+        ' Mono begins an edit as rows are added to the shown grid; left open, the clear throws.
+        DataGridView1.CancelEdit()
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.Rows.Clear()
         For i As Integer = 0 To 15
             ' Default ramp rises from 80% to 100% across Division points; with Division 5 the
@@ -453,6 +456,9 @@ J1:     ComPortItem(0) = ""
 
         Dim clofactor As Integer = 0
         Dim workTime As Integer = 0
+        ' Mono begins an edit as rows are added to the shown grid; left open, the clear throws.
+        DataGridView1.CancelEdit()
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.Rows.Clear()
         For i As Integer = 0 To 15
 

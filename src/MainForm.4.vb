@@ -32,6 +32,9 @@ Partial Public Class MainForm
         ComboBox2.Enabled = cTempCLO.Enabled
         DataGridView1.Enabled = cTempCLO.Enabled
         ComboBox2.SelectedIndex = cTempCLO.Division - 2
+        ' Mono begins an edit as rows are added to the shown grid; left open, the clear throws.
+        DataGridView1.CancelEdit()
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.Rows.Clear()
         For i As Integer = 0 To cTempCLO.Division - 1
             DataGridView1.Rows.Add(cTempCLO.WorkTime(i), cTempCLO.CLOFactor(i))
