@@ -240,6 +240,10 @@ Public Class FileHandleClass
             sw.WriteLine("Operating Time Enabled=," & MainForm.cOperatingTime.EOLAlertEnabled.ToString & ",")
             sw.WriteLine("Operating Time Warranty=," & MainForm.cOperatingTime.DriverWarranty.ToString & ",")
             sw.WriteLine("Operating Time SendCommand=," & MainForm.cOperatingTime.SendCommand.ToString & ",")
+
+            sw.WriteLine("Day Log Enabled=," & MainForm.cDayLog.Enabled.ToString & ",")
+            sw.WriteLine("Day Log Initial Time=," & MainForm.cDayLog.InitialTime.ToString & ",")
+            sw.WriteLine("Day Log SendCommand=," & MainForm.cDayLog.SendCommand.ToString & ",")
             sw.Close()
             FileClose(1)
             MsgBox("File Saved!", MsgBoxStyle.OkOnly, "Save file")

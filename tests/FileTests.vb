@@ -47,6 +47,9 @@ Module FileTests
         Drag(f.TrackBar4, 200)
         f.CheckBox2.Checked = True
         f.TextBox13.Text = "800"
+        f.DayLogInitialEnabled_CheckBox.Checked = True
+        f.DayLogInitialTime_NumericUpDown.Value = 900
+        f.DayLogDownload_CheckBox.Checked = True
         f.SaveFileDialog1.FileName = path
         Same("Save file", String.Join("|", Answering(Sub() f.ToolSave.PerformClick())), "saved without asking for a name")
         Check(IO.File.ReadAllText(path).Contains("Client Name=,Harbour Lights,"), "file written")
@@ -58,6 +61,9 @@ Module FileTests
         Drag(f.TrackBar4, 50)
         f.CheckBox2.Checked = False
         f.TextBox13.Text = "300"
+        f.DayLogInitialEnabled_CheckBox.Checked = False
+        f.DayLogInitialTime_NumericUpDown.Value = 720
+        f.DayLogDownload_CheckBox.Checked = False
 
         Answering(Sub() f.OpenToolStripMenuItem.PerformClick(), ChooseFile(path))
         Same("Harbour Lights", f.TextBox1.Text, "client name")
@@ -68,6 +74,7 @@ Module FileTests
         Check(f.CheckBox16.Checked, "override")
         Same(200, f.TrackBar4.Value, "fade interval")
         Check(f.CheckBox2.Checked And f.TextBox13.Text = "800", "life time")
+        Check(f.DayLogInitialEnabled_CheckBox.Checked And f.DayLogInitialTime_NumericUpDown.Value = 900 And f.DayLogDownload_CheckBox.Checked, "day log")
         ' The opened file is the saved state: closing now asks nothing.
         Same(0, Answering(Sub() f.Close()).Count, "no question after opening")
     End Sub
