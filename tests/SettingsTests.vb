@@ -53,11 +53,9 @@ Module SettingsTests
         f.CheckBox14.Checked = True
         Check(f.ComboBox2.Enabled And f.cTempCLO.Enabled And f.CheckBox3.Checked, "CLO enabled and mirrored")
         f.ComboBox2.SelectedIndex = 6
-        Pump(300)
         Same(8, f.cTempCLO.Division, "division picked from the list")
         Same("0/80 27/83 55/86 82/89 110/91 137/94 164/97 192/100", String.Join(" ", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "/" & r.Cells(1).Value)), "table of eight rows")
         f.ComboBox2.Text = "3"
-        Pump(300)
         Same(3, f.cTempCLO.Division, "division typed")
         Same(3, f.DataGridView1.RowCount, "rows")
         Same("0/80 0/80 73/90 146/100 800/100", Points(f.CLO_Chart, "Series1", 1), "curve of three points")
