@@ -219,6 +219,8 @@ J1:     ComPortItem(0) = ""
                 Next i
 
                 DataGridView1.ClearSelection()
+                ' Ends the edit Mono begins on the first cell as rows are added, so a click picks a cell.
+                DataGridView1.CancelEdit()
             End If
 
         End If
@@ -449,6 +451,7 @@ J1:     ComPortItem(0) = ""
             End If
 
         Next i
+        DataGridView1.CancelEdit()
 
     End Sub
 

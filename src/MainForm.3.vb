@@ -57,6 +57,8 @@ Partial Public Class MainForm
                     Interval_Label5.Visible = True
                 End If
 
+                ' Ends the edit Mono begins as the row is added; moving on would commit its empty text.
+                DataGridView2.CancelEdit()
                 DataGridView2.Item(0, cell_select - 1).ReadOnly = True
                 ' The row must be made current before CurrentRow can set its height.
                 DataGridView2.CurrentCell = DataGridView2.Item(0, cell_select - 1)

@@ -40,6 +40,7 @@ Partial Public Class MainForm
             DataGridView1.Rows.Add(cTempCLO.WorkTime(i), cTempCLO.CLOFactor(i))
         Next i
         DataGridView1.ClearSelection()
+        DataGridView1.CancelEdit()
         readingFile = False
         Send_Checkbox2.Checked = cTempCLO.SendCommand
         Call DrawCLOCurve()

@@ -202,7 +202,6 @@ Partial Class MidpointShiftDialog
         Me.InputMidShift_NumericUpDown.Name = "InputMidShift_NumericUpDown"
         Me.InputMidShift_NumericUpDown.Size = New System.Drawing.Size(54, 27)
         Me.InputMidShift_NumericUpDown.TabIndex = 17
-        Me.InputMidShift_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TimeZone_NumericUpDown
         '
@@ -213,7 +212,6 @@ Partial Class MidpointShiftDialog
         Me.TimeZone_NumericUpDown.Name = "TimeZone_NumericUpDown"
         Me.TimeZone_NumericUpDown.Size = New System.Drawing.Size(55, 27)
         Me.TimeZone_NumericUpDown.TabIndex = 18
-        Me.TimeZone_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LongitudeDegree_NumericUpDown
         '
@@ -226,7 +224,6 @@ Partial Class MidpointShiftDialog
         Me.LongitudeDegree_NumericUpDown.Name = "LongitudeDegree_NumericUpDown"
         Me.LongitudeDegree_NumericUpDown.Size = New System.Drawing.Size(50, 27)
         Me.LongitudeDegree_NumericUpDown.TabIndex = 19
-        Me.LongitudeDegree_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LatitudeDegree_NumericUpDown
         '
@@ -238,7 +235,6 @@ Partial Class MidpointShiftDialog
         Me.LatitudeDegree_NumericUpDown.Name = "LatitudeDegree_NumericUpDown"
         Me.LatitudeDegree_NumericUpDown.Size = New System.Drawing.Size(50, 27)
         Me.LatitudeDegree_NumericUpDown.TabIndex = 20
-        Me.LatitudeDegree_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LatitudeMinute_NumericUpDown
         '
@@ -249,7 +245,6 @@ Partial Class MidpointShiftDialog
         Me.LatitudeMinute_NumericUpDown.Name = "LatitudeMinute_NumericUpDown"
         Me.LatitudeMinute_NumericUpDown.Size = New System.Drawing.Size(38, 27)
         Me.LatitudeMinute_NumericUpDown.TabIndex = 21
-        Me.LatitudeMinute_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LongitudeMinute_NumericUpDown
         '
@@ -260,7 +255,6 @@ Partial Class MidpointShiftDialog
         Me.LongitudeMinute_NumericUpDown.Name = "LongitudeMinute_NumericUpDown"
         Me.LongitudeMinute_NumericUpDown.Size = New System.Drawing.Size(38, 27)
         Me.LongitudeMinute_NumericUpDown.TabIndex = 22
-        Me.LongitudeMinute_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LatitudeSecond_NumericUpDown
         '
@@ -271,7 +265,6 @@ Partial Class MidpointShiftDialog
         Me.LatitudeSecond_NumericUpDown.Name = "LatitudeSecond_NumericUpDown"
         Me.LatitudeSecond_NumericUpDown.Size = New System.Drawing.Size(40, 27)
         Me.LatitudeSecond_NumericUpDown.TabIndex = 23
-        Me.LatitudeSecond_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'LongitudeSecond_NumericUpDown
         '
@@ -282,7 +275,6 @@ Partial Class MidpointShiftDialog
         Me.LongitudeSecond_NumericUpDown.Name = "LongitudeSecond_NumericUpDown"
         Me.LongitudeSecond_NumericUpDown.Size = New System.Drawing.Size(40, 27)
         Me.LongitudeSecond_NumericUpDown.TabIndex = 24
-        Me.LongitudeSecond_NumericUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'DayLightSaving_CheckBox
         '

@@ -52,8 +52,10 @@ Module SettingsTests
         Pump(300)
         f.CheckBox14.Checked = True
         Check(f.ComboBox2.Enabled And f.cTempCLO.Enabled And f.CheckBox3.Checked, "CLO enabled and mirrored")
+        ClickReaches(f.DataGridView1, 2)
         f.ComboBox2.SelectedIndex = 6
         Same(8, f.cTempCLO.Division, "division picked from the list")
+        ClickReaches(f.DataGridView1, 1)
         Same("0/80 27/83 55/86 82/89 110/91 137/94 164/97 192/100", String.Join(" ", f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "/" & r.Cells(1).Value)), "table of eight rows")
         f.ComboBox2.Text = "3"
         Same(3, f.cTempCLO.Division, "division typed")
@@ -66,6 +68,13 @@ Module SettingsTests
         Same(800, CInt(f.DataGridView1.Rows(1).Cells(0).Value), "work time clamped to 800")
         Same(800, f.cTempCLO.WorkTime(1), "work time stored")
         Same(800, f.cTempCLO.WorkTime(15), "unused tail follows the last row")
+    End Sub
+
+    ''' <summary>No edit is left open on the grid, and a row's work time can be made current.</summary>
+    Sub ClickReaches(grid As DataGridView, row As Integer)
+        Check(Not grid.IsCurrentCellInEditMode, "no edit left open")
+        grid.CurrentCell = grid.Rows(row).Cells(0)
+        Same(row, grid.CurrentCellAddress.Y, "work time of row " & row & " made current")
     End Sub
 
     Sub Dimming()
@@ -150,6 +159,7 @@ Module SettingsTests
         Dim f = Fresh()
         f.TabControl1.SelectedIndex = 5
         Same(4, f.DataGridView2.RowCount, "a row per level step")
+        Same("START   → LEVEL 1", f.DataGridView2.Rows(0).Cells(0).Value, "first step named")
         Drag(f.TrackBar4, 200)
         Same("200", CStr(f.DataGridView2.Rows(2).Cells(1).Value), "grid follows the bar")
         Same(200, f.cTempFadeTime.Interval(2), "bar's interval stored")
