@@ -45,10 +45,9 @@ Public Class CLOClass
         current.Enabled = Me.Enabled
         current.Division = Me.Division
 
-        ' Only the array references are copied, so both objects then share the same WorkTime and
-        ' CLOFactor arrays and an element change in one shows in the other.
-        current.WorkTime = Me.WorkTime
-        current.CLOFactor = Me.CLOFactor
+        ' The arrays are copied, so an element change in one object does not show in the other.
+        current.WorkTime = Me.WorkTime.Clone()
+        current.CLOFactor = Me.CLOFactor.Clone()
         current.SendCommand = Me.SendCommand
     End Sub
 
@@ -56,8 +55,8 @@ Public Class CLOClass
         Me.Enabled = current.Enabled
         Me.Division = current.Division
 
-        Me.WorkTime = current.WorkTime
-        Me.CLOFactor = current.CLOFactor
+        Me.WorkTime = current.WorkTime.Clone()
+        Me.CLOFactor = current.CLOFactor.Clone()
         Me.SendCommand = current.SendCommand
     End Sub
 End Class

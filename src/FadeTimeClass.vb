@@ -63,9 +63,10 @@ Public Class FadeTimeClass
         ' the result.
         If current.Enabled <> tempFadeTime.Enabled Or current.SendCommand <> tempFadeTime.SendCommand Then Return True
 
-        ' Uses this instance's LevelStage, so both Interval arrays need at least that many entries
-        ' or indexing throws. With the default 4, indexes 0 to 3 are compared and index 4 is not.
-        For idx As Integer = 0 To LevelStage - 1
+        ' Uses this instance's LevelStage, so both Interval arrays need LevelStage + 1 entries or
+        ' indexing throws. With the default 4, the start step and the four level steps, indexes 0
+        ' to 4, are compared.
+        For idx As Integer = 0 To LevelStage
             If current.Interval(idx) <> tempFadeTime.Interval(idx) Then Return True
         Next
 
@@ -79,8 +80,8 @@ Public Class FadeTimeClass
     Public Sub Read(ByVal current As FadeTimeClass)
         current.Enabled = Enabled
         current.LevelStage = LevelStage
-        ' Copies the array reference, so both objects share one Interval array afterwards.
-        current.Interval = Interval
+        ' Copies the array, so the two objects do not share one Interval array afterwards.
+        current.Interval = Interval.Clone()
         current.SendCommand = SendCommand
     End Sub
     ''' <summary>
@@ -89,8 +90,8 @@ Public Class FadeTimeClass
     Public Sub Write(ByVal current As FadeTimeClass)
         Enabled = current.Enabled
         LevelStage = current.LevelStage
-        ' Shares current's array, as in Read.
-        Interval = current.Interval
+        ' Copies current's array, as in Read.
+        Interval = current.Interval.Clone()
         SendCommand = current.SendCommand
     End Sub
 

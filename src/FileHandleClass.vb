@@ -52,9 +52,10 @@ Public Class FileHandleClass
 
         Dim seperators(0) As Char
         seperators(0) = ","
+        Dim sr As System.IO.StreamReader = Nothing
         Try
             ' False turns off byte order mark detection.
-            Dim sr As New System.IO.StreamReader(FilePath, False)
+            sr = New System.IO.StreamReader(FilePath, False)
             'Read System data
             Do While sr.EndOfStream <> True
                 Temp = sr.ReadLine
@@ -159,6 +160,7 @@ Public Class FileHandleClass
             sr.Close()
             FileClose(1)
         Catch
+            If sr IsNot Nothing Then sr.Close()
             MsgBox("Read data error! Please recheck if the file is opening!", MsgBoxStyle.Critical, "Open File")
         End Try
     End Sub

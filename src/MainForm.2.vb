@@ -53,6 +53,9 @@ Partial Public Class MainForm
     Friend tempTimeZone As Double = 0
     Friend tempLongitde As Double = 0
     Friend tempLatitude As Double = 0
+    Friend tempMidNight As Double = 0
+    Friend tempKeyinMidPoint As Integer = 0
+    Friend tempKeyin As Boolean = True
 
     Public Sub New()
 

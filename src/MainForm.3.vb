@@ -160,7 +160,7 @@ Partial Public Class MainForm
 
         ' 1.4167 days is about 2040 minutes, which is 10:00 on the following day.
         If (start4_time >= 1.4167) Then
-            lev5 = lev4
+            lev5 = Level4_Bar.Value
         Else
             lev5 = Level5_Bar.Value
         End If
@@ -674,10 +674,13 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub BT_Midpoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Midpoint.Click
-        ' The dialog's Cancel puts the location back from these.
+        ' The dialog's Cancel puts the location and shift back from these.
         tempTimeZone = cTempDimming.TimeZone
         tempLongitde = cTempDimming.Longitude
         tempLatitude = cTempDimming.Latitude
+        tempMidNight = cTempDimming.MidNight
+        tempKeyinMidPoint = cTempDimming.KeyinMidPoint
+        tempKeyin = keyin
         Call LoadMidpointDatatoObjects(cTempMidpointData)
         MidpointShiftDialog.ShowDialog()
     End Sub

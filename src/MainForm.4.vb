@@ -299,7 +299,7 @@ Partial Public Class MainForm
             cCLO.IsModified(cCLO, cTempCLO) Or cOverride.IsModified(cOverride, cTempOverride) Or _
             cDimming.IsModified(cDimming, cTempDimming) Or cFadeTime.IsModified(cFadeTime, cTempFadeTime) Or _
             cLifeTime.IsModified(cLifeTime, cTempLifeTime) Or cOperatingTime.IsModified(cOperatingTime, cTempOperatingTime) Or _
-            cMidpointData.IsModified(cMidpointData, cTempMidpointData) Then
+            cDayLog.IsModified(cDayLog, cTempDayLog) Or cMidpointData.IsModified(cMidpointData, cTempMidpointData) Then
 
             If MessageBox.Show("Some data have been modified! Would you close this program?", "Confirm Dialog", _
                     MessageBoxButtons.OKCancel) = DialogResult.Cancel Then
@@ -483,10 +483,11 @@ Partial Public Class MainForm
                         Else
                             poll_step = 2
                         End If
-                        sendingCommand = sendingCommand + 1
-                        ' Progress is counted per send step, whether or not the group is enabled.
-                        ' For example, after the third step, 3 / 11 * 100 = 27.27, which becomes
-                        ' 27 when stored in the Integer Value.
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
+                        ' Progress is counted per send step, whether or not the group is enabled,
+                        ' and a retried send is not counted again. For example, after the third
+                        ' step, 3 / 11 * 100 = 27.27, which becomes 27 when stored in the Integer
+                        ' Value.
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -516,7 +517,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 3
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -543,12 +544,12 @@ Partial Public Class MainForm
                         Else
                             poll_step = 4
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 67  'Receive Override command respond
+                    Case 67  'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
                         cCommand.GetWriteReadCommandData(67, len_data)
@@ -558,7 +559,7 @@ Partial Public Class MainForm
                         poll_step = 49
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 4          'Send Override command
+                    Case 4          'Send CLO command
                         If cTempCLO.SendCommand = True Then
 
                             len_data = 19
@@ -569,11 +570,11 @@ Partial Public Class MainForm
                         Else
                             poll_step = 5
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 68  'Receive Override command respond
+                    Case 68  'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
                         cCommand.GetWriteReadCommandData(68, len_data)
@@ -583,7 +584,7 @@ Partial Public Class MainForm
                         poll_step = 49
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 5          'Send OverrideTime command
+                    Case 5          'Send CLO command
                         If cTempCLO.SendCommand = True Then
                             len_data = 19
                             cCommand.GetWriteSetCommandData(5, len_data)
@@ -593,12 +594,12 @@ Partial Public Class MainForm
                         Else
                             poll_step = 16
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 69  'Receive OverrideTime command respond
+                    Case 69  'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
                         cCommand.GetWriteReadCommandData(69, len_data)
@@ -619,7 +620,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 17
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -645,7 +646,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 22
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -673,7 +674,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 25
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -700,7 +701,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 26
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -727,7 +728,7 @@ Partial Public Class MainForm
                         Else
                             poll_step = 27
                         End If
-                        sendingCommand = sendingCommand + 1
+                        If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
@@ -840,7 +841,7 @@ Partial Public Class MainForm
                                 checksum = RxCheckSum(recv_data, find_start)
                                 ' The reply checksum is expected with its high byte 17 places
                                 ' after the start byte and its low byte 18 places after it.
-                                If (checksum >> 8) <> recv_data(find_start + 17) And (checksum And &HFF) <> recv_data(find_start + 18) Then
+                                If (checksum >> 8) <> recv_data(find_start + 17) Or (checksum And &HFF) <> recv_data(find_start + 18) Then
                                     error_status += 1
                                 End If
                                 ' Bytes 1 to 16 after the start byte must echo bytes 1 to 16 of

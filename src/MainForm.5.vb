@@ -82,9 +82,9 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.AOCSetting
                         nextPollStep = ReadCommandTypeEnum.CLOSetting1
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         ' VB "/" divides as floating point, and the result is rounded when stored
-                        ' in Value. For example, 1 / 13 * 100 = 7.69 becomes 8. Retries also add
+                        ' in Value. For example, 1 / 13 * 100 = 7.69 becomes 8. Retries do not add
                         ' to sendingCommand.
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
@@ -100,7 +100,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.CLOSetting1
                         nextPollStep = ReadCommandTypeEnum.CLOSetting2
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -115,7 +115,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.CLOSetting2
                         nextPollStep = ReadCommandTypeEnum.CLOSetting3
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -130,7 +130,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.CLOSetting3
                         nextPollStep = ReadCommandTypeEnum.CLOSetting4
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -145,7 +145,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.CLOSetting4
                         nextPollStep = ReadCommandTypeEnum.DimmingProfile1
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -160,7 +160,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.DimmingProfile1
                         nextPollStep = ReadCommandTypeEnum.DimmingProfile2
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -174,7 +174,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.DimmingProfile2
                         nextPollStep = ReadCommandTypeEnum.FadeTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -189,7 +189,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.FadeTime
                         nextPollStep = ReadCommandTypeEnum.LifeTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -204,7 +204,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.LifeTime
                         nextPollStep = ReadCommandTypeEnum.OperatingTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -219,7 +219,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.OperatingTime
                         nextPollStep = ReadCommandTypeEnum.WorkingTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -234,7 +234,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.WorkingTime
                         nextPollStep = ReadCommandTypeEnum.DayLog
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -249,7 +249,7 @@ Partial Public Class MainForm
                         retryPollStep = ReadCommandTypeEnum.DayLog
                         nextPollStep = ReadCommandTypeEnum.Override
                         poll_step = ReadCommandTypeEnum.ReCheckStep
-                        sendingCommand += 1
+                        If ComReTryCnt = 0 Then sendingCommand += 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         ReadTimer.Enabled = True
                         Exit Sub
@@ -301,7 +301,7 @@ Partial Public Class MainForm
                                 ' + 17 and low byte at temp_point + 18. For example, a sum of
                                 ' &H0123 is expected as &H01 then &H23.
                                 sum = RxCheckSum(recv_data, temp_point)
-                                If ((sum >> 8 <> recv_data(temp_point + 17)) And ((sum And &HFF) <> recv_data(temp_point + 18))) Then
+                                If ((sum >> 8 <> recv_data(temp_point + 17)) Or ((sum And &HFF) <> recv_data(temp_point + 18))) Then
                                     retry_flag += 1
                                 End If
                             Else
@@ -445,13 +445,11 @@ Partial Public Class MainForm
                                     cTempOperatingTime.DriverWarranty = (CInt(recv_data(temp_point + 5)) << 8) + recv_data(temp_point + 6)
 
                                 Case ReadCommandTypeEnum.WorkingTime       'Working time '0x5B ' 91
-                                    ' Bytes + 3 and + 4 of this reply are not used. The Integer is
-                                    ' converted to text on assignment.
+                                    ' Bytes + 3 and + 4 of this reply are not used, nor the over-voltage
+                                    ' word at + 7 and + 8: the work duration comes from OperatingTime.
+                                    ' The Integer is converted to text on assignment.
                                     TextBox11.Text = (CInt(recv_data(temp_point + 1)) << 8) + recv_data(temp_point + 2) ' WorkOverCurrent
                                     TextBox12.Text = (CInt(recv_data(temp_point + 5)) << 8) + recv_data(temp_point + 6) ' WorkOverTemp
-                                    ' This step runs after OperatingTime, so the value read here
-                                    ' replaces the WorkDuration stored by that step.
-                                    cTempOperatingTime.WorkDuration = (CInt(recv_data(temp_point + 7)) << 8) + recv_data(temp_point + 8)  'WorkOV
 
                                 Case ReadCommandTypeEnum.DayLog         'Day Log '0x5C ' 92
                                     ' Eight big-endian words use all 16 data bytes.

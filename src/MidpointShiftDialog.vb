@@ -16,12 +16,12 @@ Public Class MidpointShiftDialog
     Private Sub Longitude_NumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LongitudeDegree_NumericUpDown.ValueChanged, LongitudeMinute_NumericUpDown.ValueChanged, LongitudeSecond_NumericUpDown.ValueChanged
 
         ' The degree is stored first. Minutes and seconds are then added or subtracted to follow
-        ' its sign, so -73 degrees 30 minutes gives -73.5. When the degree is 0 the Else branch
-        ' runs, so 0 degrees 30 minutes gives -0.5.
+        ' its sign, so -73 degrees 30 minutes gives -73.5. A degree of 0 counts as east, so 0
+        ' degrees 30 minutes gives 0.5.
         MainForm.cTempDimming.Longitude = LongitudeDegree_NumericUpDown.Value
 
         'If the value of longitude degree is positive, add the longitude otherwise, minus the longitude.
-        If LongitudeDegree_NumericUpDown.Value > 0 Then
+        If LongitudeDegree_NumericUpDown.Value >= 0 Then
 
             'Add the longitude by minutes after extracting from the decimal point of longitude degrees.
             MainForm.cTempDimming.Longitude += LongitudeMinute_NumericUpDown.Value / 60
@@ -48,11 +48,11 @@ Public Class MidpointShiftDialog
     Private Sub Latitude_NumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LatitudeDegree_NumericUpDown.ValueChanged, LatitudeMinute_NumericUpDown.ValueChanged, LatitudeSecond_NumericUpDown.ValueChanged
 
         ' This uses the same sign rule as longitude. -33 degrees 45 minutes gives -33.75, and a
-        ' zero degree subtracts its minutes and seconds.
+        ' zero degree adds its minutes and seconds (north).
         MainForm.cTempDimming.Latitude = LatitudeDegree_NumericUpDown.Value
 
         'If the value of latitude degree is positive, add the latitude otherwise, minus the latitude.
-        If LatitudeDegree_NumericUpDown.Value > 0 Then
+        If LatitudeDegree_NumericUpDown.Value >= 0 Then
 
             'Add the latitude by minutes after extracting from the decimal point of latitude degrees.
             MainForm.cTempDimming.Latitude += LatitudeMinute_NumericUpDown.Value / 60
@@ -285,10 +285,14 @@ Public Class MidpointShiftDialog
         Me.Close()
         With MainForm
             ' The ValueChanged handlers changed cTempDimming while the dialog was open. The values
-            ' held before it opened are restored here, so Cancel leaves the location unchanged.
+            ' held before it opened are restored here, so Cancel leaves the location and the shift
+            ' unchanged.
             .cTempDimming.TimeZone = .tempTimeZone
             .cTempDimming.Longitude = .tempLongitde
             .cTempDimming.Latitude = .tempLatitude
+            .cTempDimming.MidNight = .tempMidNight
+            .cTempDimming.KeyinMidPoint = .tempKeyinMidPoint
+            .keyin = .tempKeyin
 
             MainForm.Show()
             MainForm.draw_curve()

@@ -13,6 +13,7 @@ Module DeviceTests
         Add("jobs 15-17: connect, download the tabs, change them, upload them back, disconnect", AddressOf DownloadAndUpload)
         Add("job 16: a readback that does not match ends in the download error after the retries", AddressOf ReadbackMismatch)
         Add("job 17: an upload with no answer ends in its error message", AddressOf UploadNoAnswer)
+        Add("job 17: a reply with one wrong checksum byte is refused after the retries; the other groups still come", AddressOf UploadBadChecksum)
         Add("job 18: the demo sends the profile's levels in order", AddressOf Demo)
     End Sub
 
@@ -122,11 +123,12 @@ Module DeviceTests
         Try
             Dim f = Fresh()
             Connect(f)
-            For Each box In {f.Send_Checkbox2, f.Send_Checkbox3, f.Send_Checkbox4, f.Send_Checkbox5, f.Send_Checkbox6, f.OperatingDownload_Checkbox}
+            For Each box In {f.Send_Checkbox2, f.Send_Checkbox3, f.Send_Checkbox5, f.Send_Checkbox6, f.OperatingDownload_Checkbox}
                 box.Checked = False
             Next
             Same("Download to Device Error", Transfer(f.WriteCommand, f.WriteTimer), "download error")
             Same(4, Said("set 01").Count, "the AOC frame sent once and retried three times")
+            Check(Said("set 1C").Count > 0, "the override group still sent after the retries")
         Finally
             StopDevice()
         End Try
@@ -139,6 +141,21 @@ Module DeviceTests
             Connect(f)
             device.Kill()
             Same("Upload from Device Error", Transfer(f.ReadCommand, f.ReadTimer), "upload error")
+        Finally
+            StopDevice()
+        End Try
+    End Sub
+
+    Sub UploadBadChecksum()
+        StartDevice("badsum")
+        Try
+            Dim f = Fresh()
+            Connect(f)
+            Same("Upload from Device Error", Transfer(f.ReadCommand, f.ReadTimer), "upload error")
+            Same(4, Said("read 41").Count, "the AOC record asked once and retried three times")
+            Check(Not f.CheckBox5.Checked, "AOC not taken from the bad reply")
+            Check(f.CheckBox16.Checked, "override still read")
+            Same("500", f.TextBox16.Text, "work duration of the operating time record")
         Finally
             StopDevice()
         End Try

@@ -107,7 +107,29 @@ Module FileTests
         f = Fresh()
         Same(0, Answering(Sub() f.Close()).Count, "unchanged data: no question")
         Check(Not f.Visible, "closed")
+        ' One entry of a table, or the day log alone, is a change too, from the start and after a save.
+        f = Fresh()
+        Drag(f.TrackBar4, 200)
+        Check(AsksOnClose(f), "asked after a fade interval changed")
+        f.CheckBox14.Checked = True
+        f.ComboBox1.SelectedIndex = 3
+        f.TabControl1.SelectedIndex = 2
+        f.SaveFileDialog1.FileName = TempFile("settings-closing.csv")
+        Answering(Sub() f.ToolSave.PerformClick())
+        Drag(f.TrackBar6, 200)
+        Check(AsksOnClose(f), "asked after the fifth fade interval changed")
+        Drag(f.TrackBar6, 150)
+        f.DayLogInitialTime_NumericUpDown.Value = 900
+        Check(AsksOnClose(f), "asked after the day log changed")
+        f.DayLogInitialTime_NumericUpDown.Value = 840
+        f.DataGridView1.Rows(1).Cells(0).Value = 100
+        Check(AsksOnClose(f), "asked after a CLO work time changed")
     End Sub
+
+    ''' <summary>Closes the window; True when it asked first (the question is answered Cancel).</summary>
+    Function AsksOnClose(f As MainForm) As Boolean
+        Return Answering(Sub() f.Close(), Sub(d) Press(d, "Cancel")).Count = 1 And f.Visible
+    End Function
 
     Sub About()
         Dim f = Fresh()

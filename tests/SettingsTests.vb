@@ -136,8 +136,12 @@ Module SettingsTests
         Answering(Sub() f.BT_Midpoint.PerformClick(),
                   Sub(d)
                       Dim m = CType(d, MidpointShiftDialog)
+                      m.InputMidShift_NumericUpDown.Value = 90
                       m.EnableTimeShiftByUTC_Checkbox.Checked = True
                       m.TimeZone_NumericUpDown.Value = 8
+                      m.LongitudeMinute_NumericUpDown.Value = 30
+                      m.LatitudeMinute_NumericUpDown.Value = 30
+                      Check(f.cTempDimming.Longitude = 0.5 And f.cTempDimming.Latitude = 0.5, "0 degrees 30 minutes is half a degree east and north")
                       m.LongitudeDegree_NumericUpDown.Value = 121
                       Check(f.cTempDimming.TimeZone = 8 And m.CaculatedTimeShift_TextBox.Text <> "0", "calculator follows the location")
                       m.MidpointShiftDialog_Cancel_Button.PerformClick()
@@ -145,6 +149,7 @@ Module SettingsTests
         Same(1.0, f.cTempDimming.TimeZone, "Cancel restores the time zone")
         Same(0.0, f.cTempDimming.Longitude, "Cancel restores the longitude")
         Same(60, f.cTempMidpointData.FinalShiftMinutes, "Cancel keeps the shift")
+        Check(f.cTempDimming.KeyinMidPoint = 60 And f.keyin, "Cancel restores the typed shift and its mode")
     End Sub
 
     Sub Override()

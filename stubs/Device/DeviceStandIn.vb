@@ -3,7 +3,8 @@
 ' frame as the 16-byte record of the read code that checks it, answers 3-byte read requests with
 ' that record, and plays the demo levels of 0x3F frames. It starts from a device memory file and
 ' prints every frame it handles and every level it is set to.
-' Use: DeviceStandIn <pty> <device memory file> [readonly]   (readonly: setting frames are not kept)
+' Use: DeviceStandIn <pty> <device memory file> [readonly|badsum]   (readonly: setting frames are
+' not kept; badsum: the AOC record goes out with a wrong low checksum byte, as on a noisy line)
 Module DeviceStandIn
 
     ''' <summary>Setting frame code to the read code of its record.</summary>
@@ -12,6 +13,7 @@ Module DeviceStandIn
         {&H16, &H56}, {&H19, &H59}, {&H1A, &H5A}, {&H1B, &H5C}, {&H1C, &H5D}}
 
     ReadOnly Memory As New Dictionary(Of Byte, Byte())
+    Private BadSum As Boolean
 
     Function Main(args As String()) As Integer
         For Each line In File.ReadAllLines(args(1))
@@ -20,6 +22,7 @@ Module DeviceStandIn
             Memory(Convert.ToByte(parts(0).Trim(), 16)) = parts(1).Split({" "c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(h) Convert.ToByte(h, 16)).ToArray()
         Next
         Dim keepWrites As Boolean = Not args.Contains("readonly")
+        BadSum = args.Contains("badsum")
         ' Reading and writing go through streams of their own, since one stream's buffer would
         ' serve the bytes it wrote as bytes read.
         Using line As New FileStream(args(0), FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1),
@@ -81,6 +84,7 @@ Module DeviceStandIn
         Dim check As Integer = Sum(reply)
         reply.Add(CByte(check >> 8))
         reply.Add(CByte(check And &HFF))
+        If BadSum And code = &H41 Then reply(18) = reply(18) Xor CByte(1)
         port.Write(reply.ToArray(), 0, reply.Count)
         port.Flush()
         Console.WriteLine("read " & Hex(code))
