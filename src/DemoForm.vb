@@ -277,7 +277,7 @@ Public Class DemoForm
         ' MainForm.WriteTimer does the actual sending. Both buffers are emptied first so pending
         ' bytes are dropped.
         MainForm.WriteTimer.Enabled = True
-        MainForm.poll_step = 63
+        MainForm.poll_step = MainForm.WriteCommandTypeEnum.DimmingDemo
         MainForm.SerialPort1.DiscardInBuffer()
         MainForm.SerialPort1.DiscardOutBuffer()
     End Sub

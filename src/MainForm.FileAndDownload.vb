@@ -374,14 +374,14 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Starts a download at step 1. The first tick only arrives after this handler returns, so the
+    ''' Starts a download at the AOC step. The first tick only arrives after this handler returns, so the
     ''' resets below are done before the state machine runs.
     ''' </summary>
     Private Sub WriteCommand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteCommand.Click, WriteToolStripMenuItem.Click
         WriteTimer.Enabled = True
         WriteErrorMessage = False
-        poll_step = 1
-        ' Drop bytes left from earlier traffic so they are not mistaken for a reply in step 49.
+        poll_step = WriteCommandTypeEnum.AOCSetting
+        ' Drop bytes left from earlier traffic so they are not mistaken for a reply in ReCheckStep.
         SerialPort1.DiscardInBuffer()   'Clear the data of in/out buffer
         SerialPort1.DiscardOutBuffer()
         COMProgressForm.Show()
@@ -389,10 +389,10 @@ Partial Public Class MainForm
         COMProgressForm.COMProgress_Label.Text = "Data Downloading..."
         'Initialise display of progress form
         COMProgressForm.ProgressBar1.Value = 0
-        ' The Close button is shown again only when step 255 reports completion.
+        ' The Close button is shown again only when SendStop reports completion.
         COMProgressForm.Close_Button.Visible = False
         sendingCommand = 0
-        ' Denominator for the progress bar. Step 28 sets sendingCommand to this value, which is
+        ' Denominator for the progress bar. The Override step sets sendingCommand to this value, which is
         ' how completion is detected.
         totalCommandCount = 11   'total transmit commands
     End Sub
@@ -447,12 +447,12 @@ Partial Public Class MainForm
         End Try
     End Sub
     ''' <summary>
-    ''' Download state machine driven by WriteTimer. Each group has a send step (1-5, 16, 17, 22,
-    ''' 25-28) that writes a 19-byte set command, then a readback step (for example 1 to 65, 27 to
-    ''' 92) that asks the device for the group's data, then step 49, which checks the reply and
-    ''' either retries or goes on. Step 255 ends the run. Every branch turns WriteTimer off on entry
-    ''' and back on before leaving, so the next step runs on the next tick. Leaving it off ends the
-    ''' download.
+    ''' Download state machine driven by WriteTimer. Each group has a send step (its
+    ''' WriteCommandTypeEnum value) that writes a 19-byte set command, then a readback step (the
+    ''' ReadCommandTypeEnum value of the same name) that asks the device for the group's data, then
+    ''' ReCheckStep, which checks the reply and either retries or goes on. SendStop ends the run.
+    ''' Every branch turns WriteTimer off on entry and back on before leaving, so the next step runs
+    ''' on the next tick. Leaving it off ends the download.
     ''' </summary>
     Private Sub WriteTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WriteTimer.Tick
         Dim error_status As Integer
@@ -469,19 +469,19 @@ Partial Public Class MainForm
             If (SerialPort1.IsOpen = True) Then
                 WriteTimer.Enabled = False
                 Select Case poll_step
-                    Case 1          'Send AOC command
+                    Case WriteCommandTypeEnum.AOCSetting 'Send AOC command
                         If cTempAOC.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(1, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.AOCSetting, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             ' Keep a copy of the set command. The readback step refills
-                            ' cCommand.WriteBuffer with the 3-byte read request, and step 49
+                            ' cCommand.WriteBuffer with the 3-byte read request, and ReCheckStep
                             ' compares the reply against this copy.
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19)    'copy the bytes into temp buffer 
-                            poll_step = 65
+                            poll_step = ReadCommandTypeEnum.AOCSetting
                         Else
-                            poll_step = 2
+                            poll_step = WriteCommandTypeEnum.CLOSetting1
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         ' Progress is counted per send step, whether or not the group is enabled,
@@ -492,297 +492,297 @@ Partial Public Class MainForm
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    ' Clear stale input before the read request so step 49 only parses this reply.
+                    ' Clear stale input before the read request so ReCheckStep only parses this reply.
                     ' retryPollStep is where a failed check returns to. nextPollStep is where a
                     ' passed check, or one that has run out of retries, continues.
-                    Case 65         'Receive AOC command respond
+                    Case ReadCommandTypeEnum.AOCSetting 'Receive AOC command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(65, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.AOCSetting, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 1                           'for command retry to send
-                        nextPollStep = 2
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.AOCSetting 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.CLOSetting1
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 2          'Send CLO command
+                    Case WriteCommandTypeEnum.CLOSetting1 'Send CLO command
                         If cTempCLO.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(2, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.CLOSetting1, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 66
+                            poll_step = ReadCommandTypeEnum.CLOSetting1
                         Else
-                            poll_step = 3
+                            poll_step = WriteCommandTypeEnum.CLOSetting2
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 66         'Receive CLO command respond
+                    Case ReadCommandTypeEnum.CLOSetting1 'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(66, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting1, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 2                           'for command retry to send
-                        nextPollStep = 3
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.CLOSetting1 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.CLOSetting2
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 3          'Send CLO command
+                    Case WriteCommandTypeEnum.CLOSetting2 'Send CLO command
                         If cTempCLO.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(3, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.CLOSetting2, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 67
+                            poll_step = ReadCommandTypeEnum.CLOSetting2
                         Else
-                            poll_step = 4
+                            poll_step = WriteCommandTypeEnum.CLOSetting3
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 67  'Receive CLO command respond
+                    Case ReadCommandTypeEnum.CLOSetting2 'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(67, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting2, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 3                           'for command retry to send
-                        nextPollStep = 4
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.CLOSetting2 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.CLOSetting3
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 4          'Send CLO command
+                    Case WriteCommandTypeEnum.CLOSetting3 'Send CLO command
                         If cTempCLO.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(4, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.CLOSetting3, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 68
+                            poll_step = ReadCommandTypeEnum.CLOSetting3
                         Else
-                            poll_step = 5
+                            poll_step = WriteCommandTypeEnum.CLOSetting4
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 68  'Receive CLO command respond
+                    Case ReadCommandTypeEnum.CLOSetting3 'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(68, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting3, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 4                           'for command retry to send
-                        nextPollStep = 5
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.CLOSetting3 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.CLOSetting4
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 5          'Send CLO command
+                    Case WriteCommandTypeEnum.CLOSetting4 'Send CLO command
                         If cTempCLO.SendCommand = True Then
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(5, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.CLOSetting4, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 69
+                            poll_step = ReadCommandTypeEnum.CLOSetting4
                         Else
-                            poll_step = 16
+                            poll_step = WriteCommandTypeEnum.DimmingProfile1
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 69  'Receive CLO command respond
+                    Case ReadCommandTypeEnum.CLOSetting4 'Receive CLO command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(69, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting4, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 5                           'for command retry to send
-                        nextPollStep = 16
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.CLOSetting4 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.DimmingProfile1
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
-                    Case 16          'Send Dimming command
+                    Case WriteCommandTypeEnum.DimmingProfile1 'Send Dimming command
                         If cTempDimming.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(16, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.DimmingProfile1, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 80
+                            poll_step = ReadCommandTypeEnum.DimmingProfile1
                         Else
-                            poll_step = 17
+                            poll_step = WriteCommandTypeEnum.DimmingProfile2
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 80         'Receive Dimming command respond
+                    Case ReadCommandTypeEnum.DimmingProfile1 'Receive Dimming command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(80, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DimmingProfile1, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 16                           'for command retry to send
-                        nextPollStep = 17
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.DimmingProfile1 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.DimmingProfile2
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 17          'Send Dimming command
+                    Case WriteCommandTypeEnum.DimmingProfile2 'Send Dimming command
                         If cTempDimming.SendCommand = True Then
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(17, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.DimmingProfile2, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 81
+                            poll_step = ReadCommandTypeEnum.DimmingProfile2
                         Else
-                            poll_step = 22
+                            poll_step = WriteCommandTypeEnum.FadeTime
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 81         'Receive Dimming command respond
+                    Case ReadCommandTypeEnum.DimmingProfile2 'Receive Dimming command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(81, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DimmingProfile2, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 17
-                        nextPollStep = 22
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.DimmingProfile2
+                        nextPollStep = WriteCommandTypeEnum.FadeTime
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
 
                         Exit Sub
 
-                    Case 22          'Send FadeTime command
+                    Case WriteCommandTypeEnum.FadeTime 'Send FadeTime command
                         If cTempFadeTime.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(22, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.FadeTime, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 86
+                            poll_step = ReadCommandTypeEnum.FadeTime
                         Else
-                            poll_step = 25
+                            poll_step = WriteCommandTypeEnum.LifeTime
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 86         'Receive FadeTime command respond
+                    Case ReadCommandTypeEnum.FadeTime 'Receive FadeTime command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(86, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.FadeTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 22
-                        nextPollStep = 25
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.FadeTime
+                        nextPollStep = WriteCommandTypeEnum.LifeTime
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 25          'Send LifeTime command
+                    Case WriteCommandTypeEnum.LifeTime 'Send LifeTime command
                         If cTempLifeTime.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(25, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.LifeTime, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19)    'copy the bytes into temp buffer 
-                            poll_step = 89
+                            poll_step = ReadCommandTypeEnum.LifeTime
                         Else
-                            poll_step = 26
+                            poll_step = WriteCommandTypeEnum.OperatingTime
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 89         'Receive LifeTime command respond
+                    Case ReadCommandTypeEnum.LifeTime 'Receive LifeTime command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(89, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.LifeTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 25                           'for command retry to send
-                        nextPollStep = 26
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.LifeTime 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.OperatingTime
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 26          'Send DriverOperatingTime command
+                    Case WriteCommandTypeEnum.OperatingTime 'Send DriverOperatingTime command
                         If cTempOperatingTime.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(26, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.OperatingTime, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19)    'copy the bytes into temp buffer 
-                            poll_step = 90
+                            poll_step = ReadCommandTypeEnum.OperatingTime
                         Else
-                            poll_step = 27
+                            poll_step = WriteCommandTypeEnum.DayLog
                         End If
                         If ComReTryCnt = 0 Then sendingCommand = sendingCommand + 1
                         COMProgressForm.ProgressBar1.Value = sendingCommand / totalCommandCount * 100
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 90         'Receive DriverOperatingTime command respond
+                    Case ReadCommandTypeEnum.OperatingTime 'Receive DriverOperatingTime command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(90, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.OperatingTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 26                           'for command retry to send
-                        nextPollStep = 27
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.OperatingTime 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.DayLog
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
 
-                    Case 27          'Send DayLog command
+                    Case WriteCommandTypeEnum.DayLog 'Send DayLog command
                         If cTempDayLog.SendCommand = True Then
 
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(27, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.DayLog, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19)    'copy the bytes into temp buffer 
-                            poll_step = 92
+                            poll_step = ReadCommandTypeEnum.DayLog
                         Else
-                            poll_step = 28
+                            poll_step = WriteCommandTypeEnum.Override
                         End If
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 92         'Receive DayLog command respond
+                    Case ReadCommandTypeEnum.DayLog 'Receive DayLog command respond
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(92, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DayLog, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 27                           'for command retry to send
-                        nextPollStep = 28
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.DayLog 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.Override
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 28          'Send Manual Override time command
+                    Case WriteCommandTypeEnum.Override 'Send Manual Override time command
                         If cTempOverride.SendCommand = True Then
                             len_data = 19
-                            cCommand.GetWriteSetCommandData(28, len_data)
+                            cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.Override, len_data)
                             SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                             Array.Copy(cCommand.WriteBuffer, write_buf, 19) 'copy the bytes into temp buffer 
-                            poll_step = 93
+                            poll_step = ReadCommandTypeEnum.Override
                         Else
-                            poll_step = 255
+                            poll_step = WriteCommandTypeEnum.SendStop
 
 
                         End If
-                        ' Last group. Progress is forced to full here, and step 255 compares
+                        ' Last group. Progress is forced to full here, and SendStop compares
                         ' sendingCommand with totalCommandCount before showing "Download
                         ' Completed!".
                         sendingCommand = totalCommandCount
@@ -790,34 +790,34 @@ Partial Public Class MainForm
                         WriteTimer.Enabled = True
                         Exit Sub
 
-                    Case 93         'Receive Manual Override time command respond
+                    Case ReadCommandTypeEnum.Override 'Receive Manual Override time command respond
 
                         SerialPort1.DiscardInBuffer()
                         len_data = 3
-                        cCommand.GetWriteReadCommandData(93, len_data)
+                        cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.Override, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)        'Send 3 bytes for read the specific group data
-                        retryPollStep = 28                           'for command retry to send
-                        nextPollStep = 255
-                        poll_step = 49
+                        retryPollStep = WriteCommandTypeEnum.Override 'for command retry to send
+                        nextPollStep = WriteCommandTypeEnum.SendStop
+                        poll_step = WriteCommandTypeEnum.ReCheckStep
                         WriteTimer.Enabled = True
 
                         Exit Sub
 
 
-                    Case 63     'Trigger timer reset
+                    Case WriteCommandTypeEnum.DimmingDemo 'Trigger timer reset
                         len_data = 19
-                        cCommand.GetWriteSetCommandData(63, len_data)
+                        cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.DimmingDemo, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
                         If ComReTryCnt = 0 Then
                         End If
-                        poll_step = 255
+                        poll_step = WriteCommandTypeEnum.SendStop
                         WriteTimer.Enabled = True
                         Exit Sub
 
                     ' Checks the readback reply. cCommand.WriteBuffer still holds the 3-byte read
                     ' request here, and write_buf holds the 19-byte set command that was sent
                     ' before it.
-                    Case 49     'Search the packet start and check.
+                    Case WriteCommandTypeEnum.ReCheckStep 'Search the packet start and check.
                         len_data = SerialPort1.BytesToRead
 
                         ' The reply must already be buffered when this tick runs. With 19 bytes or
@@ -849,7 +849,7 @@ Partial Public Class MainForm
                                 ' (LifeTime), mismatches are not counted.
                                 For i = 1 To 16
                                     If recv_data(find_start + i) <> write_buf(i) Then
-                                        If retryPollStep = 25 Then
+                                        If retryPollStep = WriteCommandTypeEnum.LifeTime Then
                                             If recv_data(find_start + 1) = 0 Or recv_data(find_start + 7) = 0 Then
                                                 'Nothing
                                             End If
@@ -867,7 +867,7 @@ Partial Public Class MainForm
                         End If
 
                         ' A failed check resends the same set command, up to 3 retries (4 attempts
-                        ' in all). After the last one the error flag is kept for step 255, and the
+                        ' in all). After the last one the error flag is kept for SendStop, and the
                         ' download moves on to the next group instead of stopping.
                         If error_status <> 0 Then
 
@@ -892,7 +892,7 @@ Partial Public Class MainForm
                     ' WriteTimer stays off from here, which lets Timer1 enable Read and Write
                     ' again. The error box appears once per download if any group ran out of
                     ' retries.
-                    Case 255
+                    Case WriteCommandTypeEnum.SendStop
                         WriteTimer.Enabled = False
 
                         If WriteErrorMessage = True Then
