@@ -71,8 +71,6 @@ Public Class CommandClass
     ''' </summary>
     Public Sub GetWriteReadCommandData(ByVal type As Byte, ByVal dataLength As Integer)
 
-        Dim temp As Integer = 0
-        Dim tempChar As Byte = 0
         Dim CheckSum As Integer
 
         ' dataLength is ByVal and every case overwrites it, so the caller's value never decides
@@ -192,7 +190,6 @@ Public Class CommandClass
     Public Sub GetWriteSetCommandData(ByVal type As Byte, ByVal dataLength As Integer)
 
         Dim temp As Integer = 0
-        Dim tempChar As Byte = 0
         Dim CheckSum As Integer
 
         Select Case (type)
@@ -306,7 +303,6 @@ Public Class CommandClass
             Case &H10 ' 0x10 Dimming Append 
                 'data format: Transmit CMD (0x16=0x70=p) + profile number + level stage + learning  + midpoint shift
                 dataLength = 19
-                Dim shiftBase As Integer = -1000 + 1000 - 200
                 WriteBuffer(0) = &H10 ' 16
                 ' The profile number goes out one higher than CurrentProfile, while 0x11 uses
                 ' CurrentProfile directly as an array index. Index 0 is therefore sent as 1.
@@ -436,8 +432,8 @@ Public Class CommandClass
 
                 End If
 
-                WriteBuffer(3) = CInt(MainForm.cTempDayLog.InitialTime >> 8)
-                WriteBuffer(4) = CInt(MainForm.cTempDayLog.InitialTime And &HFF)
+                WriteBuffer(3) = MainForm.cTempDayLog.InitialTime >> 8
+                WriteBuffer(4) = MainForm.cTempDayLog.InitialTime And &HFF
 
                 For temp = 5 To 16
                     WriteBuffer(temp) = 0
@@ -508,8 +504,5 @@ Public Class CommandClass
 
     End Function
 
-
-End Class
-Class ComPortBox
 
 End Class

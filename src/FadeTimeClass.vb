@@ -1,5 +1,4 @@
 Imports System
-Imports Cursor = System.Windows.Forms.Cursor
 
 ''' <summary>
 ''' Fade Time

@@ -28,7 +28,7 @@ Public Class LifeTimeClass
         current.ResetEnabled <> tempLifeTime.ResetEnabled Then
             Return True
         Else
-            Return (False)
+            Return False
         End If
     End Function
 

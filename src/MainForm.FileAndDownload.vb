@@ -808,8 +808,6 @@ Partial Public Class MainForm
                         len_data = 19
                         cCommand.GetWriteSetCommandData(WriteCommandTypeEnum.DimmingDemo, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        End If
                         poll_step = WriteCommandTypeEnum.SendStop
                         WriteTimer.Enabled = True
                         Exit Sub

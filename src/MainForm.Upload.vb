@@ -76,9 +76,6 @@ Partial Public Class MainForm
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.AOCSetting, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
 
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.AOCSetting
                         nextPollStep = ReadCommandTypeEnum.CLOSetting1
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -94,9 +91,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting1, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.CLOSetting1
                         nextPollStep = ReadCommandTypeEnum.CLOSetting2
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -109,9 +103,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting2, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.CLOSetting2
                         nextPollStep = ReadCommandTypeEnum.CLOSetting3
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -124,9 +115,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting3, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.CLOSetting3
                         nextPollStep = ReadCommandTypeEnum.CLOSetting4
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -139,9 +127,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.CLOSetting4, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.CLOSetting4
                         nextPollStep = ReadCommandTypeEnum.DimmingProfile1
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -154,9 +139,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DimmingProfile1, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.DimmingProfile1
                         nextPollStep = ReadCommandTypeEnum.DimmingProfile2
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -168,9 +150,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DimmingProfile2, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.DimmingProfile2
                         nextPollStep = ReadCommandTypeEnum.FadeTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -183,9 +162,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.FadeTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.FadeTime
                         nextPollStep = ReadCommandTypeEnum.LifeTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -198,9 +174,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.LifeTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.LifeTime
                         nextPollStep = ReadCommandTypeEnum.OperatingTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -213,9 +186,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.OperatingTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.OperatingTime
                         nextPollStep = ReadCommandTypeEnum.WorkingTime
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -228,9 +198,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.WorkingTime, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.WorkingTime
                         nextPollStep = ReadCommandTypeEnum.DayLog
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -243,9 +210,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.DayLog, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
                         retryPollStep = ReadCommandTypeEnum.DayLog
                         nextPollStep = ReadCommandTypeEnum.Override
                         poll_step = ReadCommandTypeEnum.ReCheckStep
@@ -258,9 +222,6 @@ Partial Public Class MainForm
                         len_data = 3
                         cCommand.GetWriteReadCommandData(ReadCommandTypeEnum.Override, len_data)
                         SerialPort1.Write(cCommand.WriteBuffer, 0, len_data)
-                        If ComReTryCnt = 0 Then
-                        Else
-                        End If
 
                         retryPollStep = ReadCommandTypeEnum.Override
                         nextPollStep = ReadCommandTypeEnum.SendStop
