@@ -307,7 +307,7 @@ Public Class CommandClass
                 ' The profile number goes out one higher than CurrentProfile, while 0x11 uses
                 ' CurrentProfile directly as an array index. Index 0 is therefore sent as 1.
                 WriteBuffer(1) = (MainForm.cTempDimming.CurrentProfile + &H1) And &HFF ' 1
-                WriteBuffer(2) = (MainForm.cTempDimming.LevelSatge) And &HFF ' 2
+                WriteBuffer(2) = (MainForm.cTempDimming.LevelStage) And &HFF ' 2
                 ' LearningOnTime is multiplied by 0x3C (60) and sent high byte first. For example,
                 ' 5 becomes 300 = 0x012C and is sent as 01 2C. The product must stay below 65536,
                 ' or the high byte does not fit.

@@ -22,10 +22,10 @@ Public Class DemoForm
     End Sub
     Private Sub draw_curve()
         Dim v1, v2, v3, v4, v5 As Integer
-        Dim t5Msecd, t1Msecd As Integer
+        Dim firstMinute, lastMinute As Integer
         Dim t4, t3, t2, t1 As Double
-        t1Msecd = MainForm.Time1_Bar.Maximum
-        t5Msecd = MainForm.Time1_Bar.Minimum
+        lastMinute = MainForm.Time1_Bar.Maximum
+        firstMinute = MainForm.Time1_Bar.Minimum
         ''adjust origin 
         Chart1.ChartAreas("ChartArea1").AxisX.LabelStyle.Format = "mm:ss"
         Chart1.ChartAreas("ChartArea1").AxisY.Maximum = 100
@@ -36,10 +36,10 @@ Public Class DemoForm
         Chart1.ChartAreas("ChartArea1").AxisX.Minimum = 0
 
         ''time_dimming
-        t1 = 0.0006944444444 * (MainForm.Time1_Bar.Value - t5Msecd) / (t1Msecd - t5Msecd) * ComboBox1.Text
-        t2 = 0.0006944444444 * (MainForm.Time2_Bar.Value - t5Msecd) / (t1Msecd - t5Msecd) * ComboBox1.Text
-        t3 = 0.0006944444444 * (MainForm.Time3_Bar.Value - t5Msecd) / (t1Msecd - t5Msecd) * ComboBox1.Text
-        t4 = 0.0006944444444 * (MainForm.Time4_Bar.Value - t5Msecd) / (t1Msecd - t5Msecd) * ComboBox1.Text
+        t1 = 0.0006944444444 * (MainForm.Time1_Bar.Value - firstMinute) / (lastMinute - firstMinute) * ComboBox1.Text
+        t2 = 0.0006944444444 * (MainForm.Time2_Bar.Value - firstMinute) / (lastMinute - firstMinute) * ComboBox1.Text
+        t3 = 0.0006944444444 * (MainForm.Time3_Bar.Value - firstMinute) / (lastMinute - firstMinute) * ComboBox1.Text
+        t4 = 0.0006944444444 * (MainForm.Time4_Bar.Value - firstMinute) / (lastMinute - firstMinute) * ComboBox1.Text
 
         If t4 >= 1.4167 Then
             v5 = v4
@@ -84,7 +84,7 @@ Public Class DemoForm
         ' The stage count on MainForm decides how many step corners are drawn. Points go from the
         ' far end back to time 0.
         If MainForm.ComboBox1.Text = 5 Then
-            Chart1.Series("Series1").Points.AddXY((t1Msecd / 60 / 24), v5) ''adjust origin
+            Chart1.Series("Series1").Points.AddXY((lastMinute / 60 / 24), v5) ''adjust origin
             Chart1.Series("Series1").Points.AddXY(t4, v5)
             Chart1.Series("Series1").Points.AddXY(t4, v4)
             Chart1.Series("Series1").Points.AddXY(t3, v4)
@@ -92,17 +92,17 @@ Public Class DemoForm
             Chart1.Series("Series1").Points.AddXY(t2, v3)
             Chart1.Series("Series1").Points.AddXY(t2, v2)
         ElseIf MainForm.ComboBox1.Text = 4 Then
-            Chart1.Series("Series1").Points.AddXY((t1Msecd / 60 / 24), v4) ''adjust origin
+            Chart1.Series("Series1").Points.AddXY((lastMinute / 60 / 24), v4) ''adjust origin
             Chart1.Series("Series1").Points.AddXY(t3, v4)
             Chart1.Series("Series1").Points.AddXY(t3, v3)
             Chart1.Series("Series1").Points.AddXY(t2, v3)
             Chart1.Series("Series1").Points.AddXY(t2, v2)
         ElseIf MainForm.ComboBox1.Text = 3 Then
-            Chart1.Series("Series1").Points.AddXY((t1Msecd / 60 / 24), v3) ''adjust origin
+            Chart1.Series("Series1").Points.AddXY((lastMinute / 60 / 24), v3) ''adjust origin
             Chart1.Series("Series1").Points.AddXY(t2, v3)
             Chart1.Series("Series1").Points.AddXY(t2, v2)
         ElseIf MainForm.ComboBox1.Text = 2 Then
-            Chart1.Series("Series1").Points.AddXY((t1Msecd / 60 / 24), v2) ''adjust origin
+            Chart1.Series("Series1").Points.AddXY((lastMinute / 60 / 24), v2) ''adjust origin
         End If
         Chart1.Series("Series1").Points.AddXY(t1, v2)
         Chart1.Series("Series1").Points.AddXY(t1, v1)

@@ -216,12 +216,12 @@ Public Class DimmingClass
         End Set
     End Property
 
-    Public Property LevelSatge() As Integer
+    Public Property LevelStage() As Integer
         Get
-            Return _LevelSatge
+            Return _LevelStage
         End Get
         Set(ByVal value As Integer)
-            _LevelSatge = value
+            _LevelStage = value
         End Set
     End Property
     Public Property KeyinMidPoint() As Integer
@@ -283,7 +283,7 @@ Public Class DimmingClass
         Latitude = 0
         Enabled = False
         SendCommand = True
-        LevelSatge = 4
+        LevelStage = 4
         KeyinMidPoint = 0
         LearningOnTime = 2
     End Sub
@@ -390,7 +390,7 @@ Public Class DimmingClass
     ''' operand, so every array on both objects must exist.
     ''' </summary>
     Public Function IsModified(ByVal current As DimmingClass, ByVal tempDimming As DimmingClass)
-        If current.CurrentProfile <> tempDimming.CurrentProfile Or current.TimeZone <> tempDimming.TimeZone Or current.Longitude <> tempDimming.Longitude Or current.Latitude <> tempDimming.Latitude Or current.MidNight <> tempDimming.MidNight Or current.Enabled <> tempDimming.Enabled Or current.SendCommand <> tempDimming.SendCommand Or current.LevelSatge <> tempDimming.LevelSatge Or current.LearningOnTime <> tempDimming.LearningOnTime Then
+        If current.CurrentProfile <> tempDimming.CurrentProfile Or current.TimeZone <> tempDimming.TimeZone Or current.Longitude <> tempDimming.Longitude Or current.Latitude <> tempDimming.Latitude Or current.MidNight <> tempDimming.MidNight Or current.Enabled <> tempDimming.Enabled Or current.SendCommand <> tempDimming.SendCommand Or current.LevelStage <> tempDimming.LevelStage Or current.LearningOnTime <> tempDimming.LearningOnTime Then
             Return True
         End If
 
@@ -431,7 +431,7 @@ Public Class DimmingClass
         current.Enabled = Me.Enabled
         current.SendCommand = Me.SendCommand
 
-        current.LevelSatge = Me.LevelSatge
+        current.LevelStage = Me.LevelStage
 
         current.KeyinMidPoint = Me.KeyinMidPoint
         current.LearningOnTime = Me.LearningOnTime
@@ -463,7 +463,7 @@ Public Class DimmingClass
         Me.Enabled = current.Enabled
         Me.SendCommand = current.SendCommand
 
-        Me.LevelSatge = current.LevelSatge
+        Me.LevelStage = current.LevelStage
 
         Me.KeyinMidPoint = current.KeyinMidPoint
         Me.LearningOnTime = current.LearningOnTime
@@ -499,7 +499,7 @@ Public Class DimmingClass
     Private _Enabled As Boolean
     Private _SendCommand As Boolean
 
-    Private _LevelSatge As Integer
+    Private _LevelStage As Integer
     Private _KeyinMidPoint As Integer
     Private _LearningOnTime As Integer
 End Class

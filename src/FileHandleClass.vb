@@ -50,8 +50,8 @@ Public Class FileHandleClass
         Dim Temp As String = ""
         Dim Data() As String
 
-        Dim seperators(0) As Char
-        seperators(0) = ","
+        Dim separators(0) As Char
+        separators(0) = ","
         Dim sr As System.IO.StreamReader = Nothing
         Try
             ' False turns off byte order mark detection.
@@ -62,7 +62,7 @@ Public Class FileHandleClass
                 ' "AOC Enabled=,True," splits into "AOC Enabled=", "True" and an empty third part.
                 ' A value that itself holds a comma keeps only its text before that comma. A
                 ' matched key with no comma after it throws on Data(1).
-                Data = Temp.Split(seperators, StringSplitOptions.None)
+                Data = Temp.Split(separators, StringSplitOptions.None)
                 ' Values are assigned as text. Any conversion to a property's type happens on
                 ' assignment, and a failed conversion jumps to the Catch.
                 If Data(0) = "Client Name=" Then MainForm.cTempProject.ClientName = Data(1)
@@ -109,7 +109,7 @@ Public Class FileHandleClass
                 If Data(0) = "Time2=" Then MainForm.cTempDimming.TimeBar2(MainForm.cTempDimming.CurrentProfile) = Data(1)
                 If Data(0) = "Time3=" Then MainForm.cTempDimming.TimeBar3(MainForm.cTempDimming.CurrentProfile) = Data(1)
                 If Data(0) = "Time4=" Then MainForm.cTempDimming.TimeBar4(MainForm.cTempDimming.CurrentProfile) = Data(1)
-                If Data(0) = "Level Stage=" Then MainForm.cTempDimming.LevelSatge = Data(1)
+                If Data(0) = "Level Stage=" Then MainForm.cTempDimming.LevelStage = Data(1)
                 If Data(0) = "KeyinMidPoint=" Then MainForm.cTempDimming.KeyinMidPoint = Data(1)
                 If Data(0) = "LearningOnTime=" Then MainForm.cTempDimming.LearningOnTime = Data(1)
                 If Data(0) = "Dimming SendCommand=" Then MainForm.cTempDimming.SendCommand = Data(1)
@@ -206,7 +206,7 @@ Public Class FileHandleClass
             sw.WriteLine("Time2=," & MainForm.cDimming.TimeBar2(MainForm.cDimming.CurrentProfile).ToString & ",")
             sw.WriteLine("Time3=," & MainForm.cDimming.TimeBar3(MainForm.cDimming.CurrentProfile).ToString & ",")
             sw.WriteLine("Time4=," & MainForm.cDimming.TimeBar4(MainForm.cDimming.CurrentProfile).ToString & ",")
-            sw.WriteLine("Level Stage=," & MainForm.cDimming.LevelSatge.ToString & ",")
+            sw.WriteLine("Level Stage=," & MainForm.cDimming.LevelStage.ToString & ",")
             sw.WriteLine("KeyinMidPoint=," & MainForm.cDimming.KeyinMidPoint.ToString & ",")
             sw.WriteLine("LearningOnTime=," & MainForm.cDimming.LearningOnTime.ToString & ",")
             sw.WriteLine("Dimming SendCommand=," & MainForm.cDimming.SendCommand.ToString & ",")

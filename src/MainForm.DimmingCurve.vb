@@ -74,7 +74,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick
+    Private Sub PictureBox1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick
 
         ' Double-click toggles tabs 8 and 9 along with their related controls. Each tab is checked
         ' on its own, so if only one is present the two swap.
@@ -101,17 +101,12 @@ Partial Public Class MainForm
 
     Sub draw_curve()
         Dim total_minute As Integer
-        Dim change_lev5 As Integer
+        Dim first_minute As Integer
         Dim lev1 As Integer
         Dim lev2 As Integer
         Dim lev3 As Integer
         Dim lev4 As Integer
         Dim lev5 As Integer
-        Dim start_time As New DateTime
-        Dim final_time As New DateTime
-        start_time = #6/1/2015 2:00:00 PM#
-        final_time = #6/2/2015 10:00:00 AM#
-
 
         Dim start1_time As Double
         Dim start2_time As Double
@@ -120,7 +115,7 @@ Partial Public Class MainForm
         Dim p As New System.Drawing.Point
 
         total_minute = Time1_Bar.Maximum + 1
-        change_lev5 = Time1_Bar.Minimum
+        first_minute = Time1_Bar.Minimum
 
         Chart1.ChartAreas("ChartArea1").AxisY.Maximum = 100
         Chart1.ChartAreas("ChartArea1").AxisY.Minimum = 0
@@ -134,19 +129,19 @@ Partial Public Class MainForm
                 total_minute = (Time1_Bar.Maximum + 2)
                 Chart1.ChartAreas("ChartArea1").AxisX.Maximum = (total_minute / 60) / 24
 
-                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (change_lev5 / 60) / 24
+                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (first_minute / 60) / 24
                 ' 0.16666668 of a day puts a grid line every 4 hours; 0.08333334 in the other
                 ' profiles puts one every 2 hours.
                 Chart1.ChartAreas("ChartArea1").AxisX.Interval = 0.16666668
             Case 1
                 Chart1.ChartAreas("ChartArea1").AxisX.Maximum = (total_minute / 60) / 24
 
-                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (change_lev5 / 60) / 24
+                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (first_minute / 60) / 24
                 Chart1.ChartAreas("ChartArea1").AxisX.Interval = 0.08333334
             Case 2
                 Chart1.ChartAreas("ChartArea1").AxisX.Maximum = (total_minute / 60) / 24
 
-                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (change_lev5 / 60) / 24
+                Chart1.ChartAreas("ChartArea1").AxisX.Minimum = (first_minute / 60) / 24
                 Chart1.ChartAreas("ChartArea1").AxisX.Interval = 0.08333334
         End Select
 
@@ -234,8 +229,8 @@ Partial Public Class MainForm
         Chart1.Series("Series1").Points.AddXY(start1_time, lev2)
         Chart1.Series("Series1").Points.AddXY(start1_time, lev1)
         ' The curve ends with a vertical rise to 100 at the left edge of the axis.
-        Chart1.Series("Series1").Points.AddXY((change_lev5 / 60) / 24, lev1)
-        Chart1.Series("Series1").Points.AddXY((change_lev5 / 60) / 24, 100)
+        Chart1.Series("Series1").Points.AddXY((first_minute / 60) / 24, lev1)
+        Chart1.Series("Series1").Points.AddXY((first_minute / 60) / 24, 100)
 
 
         ' Bar values past 1439 are after midnight, so 24 hours is subtracted for display: 1500
@@ -277,12 +272,12 @@ Partial Public Class MainForm
 
 
 
-            ' Series3 marks the middle of the axis range, (total_minute + change_lev5) / 2
+            ' Series3 marks the middle of the axis range, (total_minute + first_minute) / 2
             ' converted to days. Series2 is the same line moved by the final shift minutes.
-            Chart1.Series("Series2").Points.AddXY((total_minute + change_lev5) / 60 / 24 / 2 + TempFinalValue / 60 / 24, 0)
-            Chart1.Series("Series2").Points.AddXY((total_minute + change_lev5) / 60 / 24 / 2 + TempFinalValue / 60 / 24, 100)
-            Chart1.Series("Series3").Points.AddXY((total_minute + change_lev5) / 60 / 24 / 2, 0)
-            Chart1.Series("Series3").Points.AddXY((total_minute + change_lev5) / 60 / 24 / 2, 100)
+            Chart1.Series("Series2").Points.AddXY((total_minute + first_minute) / 60 / 24 / 2 + TempFinalValue / 60 / 24, 0)
+            Chart1.Series("Series2").Points.AddXY((total_minute + first_minute) / 60 / 24 / 2 + TempFinalValue / 60 / 24, 100)
+            Chart1.Series("Series3").Points.AddXY((total_minute + first_minute) / 60 / 24 / 2, 0)
+            Chart1.Series("Series3").Points.AddXY((total_minute + first_minute) / 60 / 24 / 2, 100)
         End If
 
     End Sub
@@ -622,23 +617,23 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Shows the level count of cTempDimming.LevelSatge in ComboBox1 and enables only the bars and
+    ''' Shows the level count of cTempDimming.LevelStage in ComboBox1 and enables only the bars and
     ''' boxes that the stage uses: level n, and the time that starts it, from a stage of n on.
     ''' </summary>
     Private Sub InitialLevelAndTimeBars()
-        ComboBox1.SelectedIndex = cTempDimming.LevelSatge - 2
+        ComboBox1.SelectedIndex = cTempDimming.LevelStage - 2
 
-        Level3_Bar.Enabled = cTempDimming.LevelSatge >= 3
+        Level3_Bar.Enabled = cTempDimming.LevelStage >= 3
         Level3_TextBox.Enabled = Level3_Bar.Enabled
         Time2_Bar.Enabled = Level3_Bar.Enabled
         Time2_TextBox.Enabled = Level3_Bar.Enabled
 
-        Level4_Bar.Enabled = cTempDimming.LevelSatge >= 4
+        Level4_Bar.Enabled = cTempDimming.LevelStage >= 4
         Level4_TextBox.Enabled = Level4_Bar.Enabled
         Time3_Bar.Enabled = Level4_Bar.Enabled
         Time3_TextBox.Enabled = Level4_Bar.Enabled
 
-        Level5_Bar.Enabled = cTempDimming.LevelSatge >= 5
+        Level5_Bar.Enabled = cTempDimming.LevelStage >= 5
         Level5_TextBox.Enabled = Level5_Bar.Enabled
         Time4_Bar.Enabled = Level5_Bar.Enabled
         Time4_TextBox.Enabled = Level5_Bar.Enabled
@@ -665,18 +660,18 @@ Partial Public Class MainForm
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' The level count: levels past it fold onto the last used one, the bars show the folded
         ' values with only the used ones enabled, and the fade steps follow the count.
-        cTempDimming.LevelSatge = ComboBox1.SelectedIndex + 2
-        Call cTempDimming.SetLevelStage(cTempDimming.LevelSatge)
+        cTempDimming.LevelStage = ComboBox1.SelectedIndex + 2
+        Call cTempDimming.SetLevelStage(cTempDimming.LevelStage)
         Call InitialLevelAndTimeBars()
         Call LoadProfileParameters(cTempDimming.CurrentProfile)
-        TextBox7.Text = cTempDimming.LevelSatge.ToString
+        TextBox7.Text = cTempDimming.LevelStage.ToString
         Call draw_curve()
     End Sub
 
     Private Sub BT_Midpoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Midpoint.Click
         ' The dialog's Cancel puts the location and shift back from these.
         tempTimeZone = cTempDimming.TimeZone
-        tempLongitde = cTempDimming.Longitude
+        tempLongitude = cTempDimming.Longitude
         tempLatitude = cTempDimming.Latitude
         tempMidNight = cTempDimming.MidNight
         tempKeyinMidPoint = cTempDimming.KeyinMidPoint

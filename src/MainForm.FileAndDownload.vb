@@ -59,14 +59,14 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Fills the dimming controls. ComboBox1 index = LevelSatge - 2, so a stage of 2 selects index
+    ''' Fills the dimming controls. ComboBox1 index = LevelStage - 2, so a stage of 2 selects index
     ''' 0. LearningOnTime is 1-based against a 0-based index.
     ''' </summary>
     Private Sub LoadDimmingDataToObjects(ByVal dimmingClass As DimmingClass)
 
         Button2.Text = dimmingClass.ProfileName(dimmingClass.CurrentProfile)
         TextBox8.Text = dimmingClass.ProfileName(dimmingClass.CurrentProfile)
-        ComboBox1.SelectedIndex = dimmingClass.LevelSatge - 2
+        ComboBox1.SelectedIndex = dimmingClass.LevelStage - 2
         ProfileSel = dimmingClass.CurrentProfile
         LearningOnTime_ComboBox.SelectedIndex = dimmingClass.LearningOnTime - 1
         ' The midpoint shift button and label are shown only for profile 2. Profiles 0 and 1 hide

@@ -51,7 +51,7 @@ Partial Public Class MainForm
     Friend keyin As Boolean = True
     ' [Add]20150818 edit start
     Friend tempTimeZone As Double = 0
-    Friend tempLongitde As Double = 0
+    Friend tempLongitude As Double = 0
     Friend tempLatitude As Double = 0
     Friend tempMidNight As Double = 0
     Friend tempKeyinMidPoint As Integer = 0
@@ -539,7 +539,7 @@ J1:     ComPortItem(0) = ""
         End Try
     End Sub
 
-    Private Function ValideCLOFactor(ByVal value As Integer, ByVal compareVaule As Integer) As Integer
+    Private Function ValideCLOFactor(ByVal value As Integer, ByVal compareValue As Integer) As Integer
 
         If value < 10 Then
             Return 10
@@ -547,12 +547,12 @@ J1:     ComPortItem(0) = ""
             Return 100
         Else
             ' Clamp to 10 to 100, then raise to the previous row's factor; 50 after 70 becomes 70.
-            Return IIf(value < compareVaule, compareVaule, value)
+            Return IIf(value < compareValue, compareValue, value)
         End If
 
     End Function
 
-    Private Function ValideLEDWorkTime(ByVal value As Integer, ByVal compareVaule As Integer) As Integer
+    Private Function ValideLEDWorkTime(ByVal value As Integer, ByVal compareValue As Integer) As Integer
 
         If value < 0 Then
             Return 0
@@ -560,7 +560,7 @@ J1:     ComPortItem(0) = ""
             Return 800
         Else
             ' Clamp to 0 to 800, then raise to the previous row's time.
-            Return IIf(value < compareVaule, compareVaule, value)
+            Return IIf(value < compareValue, compareValue, value)
         End If
 
     End Function

@@ -336,7 +336,7 @@ Partial Public Class MainForm
                                     ' TimeBar and LevelBar array with it, so this step must run
                                     ' before DimmingProfile2. A 0 byte gives -1.
                                     cTempDimming.CurrentProfile = recv_data(temp_point + 1) - 1
-                                    cTempDimming.LevelSatge = recv_data(temp_point + 2)
+                                    cTempDimming.LevelStage = recv_data(temp_point + 2)
                                     ' The word is divided by 60. For example, bytes &H0E,&H10 =
                                     ' 3600 give 60.
                                     cTempDimming.LearningOnTime = ((CInt(recv_data(temp_point + 3)) << 8) + recv_data(temp_point + 4)) / 60

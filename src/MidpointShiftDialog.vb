@@ -288,7 +288,7 @@ Public Class MidpointShiftDialog
             ' held before it opened are restored here, so Cancel leaves the location and the shift
             ' unchanged.
             .cTempDimming.TimeZone = .tempTimeZone
-            .cTempDimming.Longitude = .tempLongitde
+            .cTempDimming.Longitude = .tempLongitude
             .cTempDimming.Latitude = .tempLatitude
             .cTempDimming.MidNight = .tempMidNight
             .cTempDimming.KeyinMidPoint = .tempKeyinMidPoint

@@ -91,7 +91,7 @@ Module SettingsTests
         Same(480, f.cTempDimming.TimeBar2(1), "typed time stored")
         ' Three levels: levels 4 and 5 fold onto level 3 and their bars are disabled.
         f.ComboBox1.SelectedIndex = 1
-        Same(3, f.cTempDimming.LevelSatge, "level count")
+        Same(3, f.cTempDimming.LevelStage, "level count")
         Check(f.cTempDimming.LevelBar4(1) = 30 And f.cTempDimming.LevelBar5(1) = 30, "levels 4 and 5 folded")
         Check(Not f.Level4_Bar.Enabled And Not f.Level5_Bar.Enabled And Not f.Time3_Bar.Enabled And f.Level3_Bar.Enabled, "unused bars disabled")
         Same("3", f.TextBox7.Text, "fade steps follow the level count")
@@ -111,7 +111,7 @@ Module SettingsTests
         TypeAndLeave(f.Level1_TextBox, "5")
         Same(10, f.Level1_Bar.Value, "a level under 10 is raised to 10")
         f.ComboBox1.Text = "9"
-        Same(5, f.cTempDimming.LevelSatge, "a count over 5 becomes 5")
+        Same(5, f.cTempDimming.LevelStage, "a count over 5 becomes 5")
         Check(f.Level5_Bar.Enabled And f.Time4_Bar.Enabled, "five levels enable every bar")
         f.LearningOnTime_ComboBox.Text = "0"
         Same(1, f.cTempDimming.LearningOnTime, "learning time under 1 becomes 1")
