@@ -251,7 +251,6 @@ Partial Public Class MainForm
         ' The midpoint lines are cleared on every redraw and drawn again only for profile 2.
         If (ProfileSel = 2) Then
             Dim TempFinalValue As Double = 0
-            Dim TempHourPrint As Integer = 0
 
             p.Y = 250
             p.X = 382
